@@ -1,0 +1,26 @@
+Namespace BLL
+Public Class boleto
+
+    Private DAOUnidade As Administradora.DAO.boleto
+
+    Public Sub New()
+        DAOUnidade = New Administradora.DAO.boleto
+    End Sub
+
+    ''' <summary>
+    ''' No As clause, so the result is Object; arguments, even empty or Nothing, reach the DAO
+    ''' unchecked.
+    ''' </summary>
+    Public Function ConsultarPorNome(ByVal Nome As String, ByVal Empresa As String)
+
+        Return DAOUnidade.ConsultarPorNome(Nome, Empresa)
+
+    End Function
+
+    Public Function ConsultarPorUnidade(ByVal bloco As String, ByVal unidade As String, ByVal Numdoc As String, ByVal Empresa As String)
+
+        Return DAOUnidade.ConsultarPorUnidade(bloco, unidade, Numdoc, Empresa)
+
+    End Function
+End Class
+End Namespace
