@@ -13,6 +13,30 @@ Public Class ExplorarUnidades
         AddHandler Me.Load, AddressOf ExplorarUnidades_Load
     End Sub
 
+    Private Sub ExplorarUnidades_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Conexao = New OleDbConnection(ConnectionString)
+        MySql = "select * from empresas"
+        cmd = New OleDbCommand(MySql, Conexao)
+        Try
+            cmd.Connection.Open()
+            MyDR = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            While MyDR.Read
+                ComboCondominios.Items.Add(MyDR("nome"))
+            End While
+        Catch ex As Exception
+            MsgBox(Err.Description)
+            MsgBox("Erro Durante Leitura da Tabela Empresas.", MsgBoxStyle.Critical)
+        Finally
+            If Conexao.State = ConnectionState.Open Then
+                Conexao.Close()
+            End If
+        End Try
+        ComboCorreio.Items.AddRange(New Object() {"Correios", "Não Correios", "Todos"})
+        If File.Exists(App_Path() + "\EmailTextoMorador.txt") Then
+            TxtMensagem.Text = File.ReadAllText(App_Path() + "\EmailTextoMorador.txt").TrimEnd()
+        End If
+    End Sub
+
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Me.Close()
     End Sub

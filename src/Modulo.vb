@@ -8,20 +8,6 @@ Imports System.Web
 Imports ImagePDF
 
 Module Modulo
-    Public Declare Auto Function GetPrivateProfileString _
-        Lib "Kernel32" (ByVal lpAppName As String, _
-    ByVal lpKeyName As String, _
-    ByVal lpDefault As String, _
-    ByVal lpReturnedString As String, _
-    ByVal nSize As Int32, _
-    ByVal lpFileName As String) As Int32
-
-    Public Declare Auto Function WritePrivateProfileString _
-            Lib "Kernel32" (ByVal lpAppName As String, _
-            ByVal lpKeyName As String, _
-            ByVal lpString As String, _
-            ByVal lpFileName As String) As Int32
-
     Public Declare Function GetSystemDirectory Lib "kernel32" Alias "GetSystemDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
     Public Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
 

@@ -1,11 +1,11 @@
 Namespace BLL
 Public Class Unidades
 
-    Private DAOUnidade As Administradora.DAO.Unidades
+    Private DAOUnidade As Global.Administradora.DAO.Unidades
 
     Public Sub New()
         ' Each instance builds its own DAO.
-        DAOUnidade = New Administradora.DAO.Unidades
+        DAOUnidade = New Global.Administradora.DAO.Unidades
     End Sub
 
     Public Function ConsultarPorNome(ByVal Nome As String, ByVal Empresa As String)

@@ -1,10 +1,10 @@
 Namespace BLL
 Public Class boleto
 
-    Private DAOUnidade As Administradora.DAO.boleto
+    Private DAOUnidade As Global.Administradora.DAO.boleto
 
     Public Sub New()
-        DAOUnidade = New Administradora.DAO.boleto
+        DAOUnidade = New Global.Administradora.DAO.boleto
     End Sub
 
     ''' <summary>

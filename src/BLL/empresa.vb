@@ -1,10 +1,10 @@
 Namespace BLL
 Public Class empresa
 
-    Private DAOUnidade As Administradora.DAO.empresa
+    Private DAOUnidade As Global.Administradora.DAO.empresa
 
     Public Sub New()
-        DAOUnidade = New Administradora.DAO.empresa
+        DAOUnidade = New Global.Administradora.DAO.empresa
     End Sub
 
     ''' <summary>

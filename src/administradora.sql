@@ -1,0 +1,15 @@
+-- Tables of administradora.mdb (SQLite under the Jet stand-in). Text compares without regard to case, as in Jet.
+CREATE TABLE empresas (código TEXT COLLATE NOCASE PRIMARY KEY, nome TEXT COLLATE NOCASE, endereço TEXT, bairro TEXT, cidade TEXT, estado TEXT, cep TEXT, cnpj TEXT, inscrição TEXT, fone TEXT, sindico TEXT, fonesindico TEXT, zelador TEXT, fonezelador TEXT, obs TEXT, bancodedados TEXT, instrução1 TEXT, instrução2 TEXT, instrução3 TEXT, instrução4 TEXT, instrução5 TEXT, unidades TEXT, tipounidade TEXT, banco TEXT, desconto MONEY, codbanco TEXT, agencia TEXT, dcagencia TEXT, conta TEXT, dcconta TEXT, carteira TEXT, datacertificado DATETIME, códigonosite TEXT, agendamento1 TEXT, agendamento2 TEXT, agendamento3 TEXT, agendamento4 TEXT, agendamento5 TEXT, agendamento6 TEXT, dtagendamento1 DATETIME, dtagendamento2 DATETIME, dtagendamento3 DATETIME, dtagendamento4 DATETIME, dtagendamento5 DATETIME, dtagendamento6 DATETIME);
+CREATE TABLE unidades (empresa TEXT COLLATE NOCASE, bloco TEXT COLLATE NOCASE, unidade TEXT COLLATE NOCASE, código TEXT, códigonosite TEXT, pessoa TEXT, morador TEXT COLLATE NOCASE, endereço TEXT, bairro TEXT, cidade TEXT, cep TEXT, estado TEXT, fone TEXT, proprietário TEXT, propendereço TEXT, propcidade TEXT, propbairro TEXT, propcep TEXT, propestado TEXT, propfone TEXT, cpf TEXT, email TEXT, tipocadastro TEXT, valormensal MONEY, desconto MONEY, datadesconto DATETIME, vencimento TEXT, acréscimo MONEY, obs TEXT, processo TEXT, senha TEXT, emitirboleto BOOLEAN);
+CREATE TABLE boletos (empresa TEXT COLLATE NOCASE, bloco TEXT COLLATE NOCASE, unidade TEXT COLLATE NOCASE, morador TEXT COLLATE NOCASE, vencto DATETIME, numdoc TEXT COLLATE NOCASE, valor MONEY, datapagto DATETIME, valorpago MONEY, encargos MONEY, valorcorrigido MONEY, tipoliquidação TEXT, ocorrências TEXT);
+CREATE TABLE inadimplentes (empresa TEXT COLLATE NOCASE, bloco TEXT COLLATE NOCASE, unidade TEXT COLLATE NOCASE, morador TEXT, parcela TEXT, valor MONEY, vencimento DATETIME, observações TEXT, datapagamento DATETIME, valorpagamento MONEY);
+CREATE TABLE parâmetros (empresa TEXT, nomeempresa TEXT, bloco TEXT, unidade TEXT, vencimento TEXT, mensagem TEXT, instrução1 TEXT, tipo TEXT);
+INSERT INTO parâmetros (empresa) VALUES ('');
+CREATE TABLE mensagem (mensagem TEXT);
+CREATE TABLE índices (ano TEXT, mês TEXT, índice DOUBLE);
+CREATE TABLE lançamentos (empresa TEXT COLLATE NOCASE, bloco TEXT COLLATE NOCASE, unidade TEXT COLLATE NOCASE, lançamento TEXT COLLATE NOCASE, valor MONEY, data DATETIME);
+CREATE TABLE contaspagar (contador INTEGER PRIMARY KEY AUTOINCREMENT, empresa TEXT COLLATE NOCASE, descrição TEXT COLLATE NOCASE, vencimento DATETIME, valor MONEY, fornecedor TEXT, tipoconta TEXT, categoria TEXT, pagamento DATETIME, cheque TEXT);
+CREATE TABLE categoria (categoriaconta TEXT COLLATE NOCASE, nivel TEXT, valor MONEY);
+CREATE TABLE fornecedores (fornecedor TEXT COLLATE NOCASE);
+CREATE TABLE tipoconta (tipoconta TEXT COLLATE NOCASE);
+CREATE TABLE balancetes (empresa TEXT COLLATE NOCASE, grupo TEXT, seq TEXT, ccusto TEXT, documento TEXT, data DATETIME, descrição TEXT COLLATE NOCASE, tipo TEXT, valor MONEY, cheque TEXT);

@@ -1,0 +1,65 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs test steps on one UI thread, as the program runs, and answers each modal window that opens
+''' (MsgBox, ShowDialog) the way a user would, recording its text.
+''' </summary>
+Public Module Ui
+    Public ReadOnly Mensagens As New List(Of String)
+    ''' <summary>Answers for the next modal windows; Yes when empty.</summary>
+    Public ReadOnly Respostas As New Queue(Of DialogResult)
+    Private ReadOnly Fila As New BlockingCollection(Of Action)
+    Private ReadOnly Campo As FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic).GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+    Private Relogio As System.Windows.Forms.Timer
+
+    Sub New()
+        Dim t As New Thread(
+            Sub()
+                Relogio = New System.Windows.Forms.Timer With {.Interval = 30}
+                AddHandler Relogio.Tick, AddressOf Responder
+                Relogio.Start()
+                For Each acao In Fila.GetConsumingEnumerable()
+                    acao()
+                Next
+            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+    End Sub
+
+    Private Sub Responder(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
+                Mensagens.Add(If(Campo.DeclaringType.IsInstanceOfType(f), CStr(Campo.GetValue(f)), f.Text))
+                f.DialogResult = If(Respostas.Count > 0, Respostas.Dequeue(), DialogResult.Yes)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs the step on the UI thread, letting its windows work, and rethrows its error.</summary>
+    Public Sub Run(ByVal passo As Action)
+        Dim erro As Exception = Nothing
+        Dim feito As New ManualResetEventSlim
+        Fila.Add(Sub()
+                     Try
+                         Mensagens.Clear()
+                         passo()
+                         Application.DoEvents()
+                     Catch ex As Exception
+                         erro = ex
+                     Finally
+                         feito.Set()
+                     End Try
+                 End Sub)
+        If Not feito.Wait(120000) Then Throw New TimeoutException("UI step did not finish")
+        If erro IsNot Nothing Then Throw New Exception("UI step failed", erro)
+    End Sub
+
+    Public Function Base() As String
+        Return AppDomain.CurrentDomain.BaseDirectory
+    End Function
+End Module
