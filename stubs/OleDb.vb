@@ -62,11 +62,9 @@ Namespace Global.System.Data.OleDb
                 Return
             End If
             Dim novo = Not File.Exists(caminho)
-            Sqlite = New SqliteConnection("Data Source=" & caminho)
+            Sqlite = New SqliteConnection("Data Source=" & caminho & ";Journal Mode=Wal")
             Sqlite.Open()
             Using c = Sqlite.CreateCommand()
-                c.CommandText = "PRAGMA busy_timeout=5000; PRAGMA journal_mode=WAL;"
-                c.ExecuteNonQuery()
                 If novo Then
                     c.CommandText = File.ReadAllText(Caminhos.Esquema(caminho))
                     c.ExecuteNonQuery()

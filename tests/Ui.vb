@@ -17,6 +17,10 @@ Public Module Ui
     Private Relogio As System.Windows.Forms.Timer
 
     Sub New()
+        ' xunit's test domain names the test folder without the trailing separator that the
+        ' program's App_Path() relies on, as it has when the program is started.
+        Dim setup = GetType(AppDomain).GetProperty("SetupInformationNoCopy", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(AppDomain.CurrentDomain)
+        If Not setup.ApplicationBase.EndsWith("/") Then setup.ApplicationBase &= "/"
         Dim t As New Thread(
             Sub()
                 Relogio = New System.Windows.Forms.Timer With {.Interval = 30}
@@ -58,6 +62,11 @@ Public Module Ui
         If Not feito.Wait(120000) Then Throw New TimeoutException("UI step did not finish")
         If erro IsNot Nothing Then Throw New Exception("UI step failed", erro)
     End Sub
+
+    ''' <summary>The program's default form instances (My.Forms), as its own code uses them.</summary>
+    Friend Function Telas() As Global.Administradora.My.MyProject.MyForms
+        Return Global.Administradora.My.MyProject.Forms
+    End Function
 
     Public Function Base() As String
         Return AppDomain.CurrentDomain.BaseDirectory
