@@ -123,8 +123,8 @@ Public Class ExplorarContas
         DataGridView1.Columns(7).Width = 80
         ' The company and counter columns are needed to edit and delete, so they stay in the grid
         ' at minimal width.
-        DataGridView1.Columns(8).Width = 0
-        DataGridView1.Columns(9).Width = 0
+        DataGridView1.Columns(8).Width = DataGridView1.Columns(8).MinimumWidth
+        DataGridView1.Columns(9).Width = DataGridView1.Columns(9).MinimumWidth
 
         Conexao = Nothing
 

@@ -257,7 +257,7 @@ Public Class FrmBalancete
         DataGridView1.Columns(5).Width = 45
         DataGridView1.Columns(6).Width = 45
         DataGridView1.Columns(7).Width = 20
-        DataGridView1.Columns(8).Width = 0
+        DataGridView1.Columns(8).Width = DataGridView1.Columns(8).MinimumWidth
 
         ' Fill opens and closes the connection itself, so none is left open here.
         Conexao = Nothing

@@ -59,9 +59,9 @@ Public Class Lançamentos
             ' Columns 0 to 2 are hidden by zero width. The click and delete handlers read column 4
             ' as the description and column 5 as the value, so the table's column order must keep
             ' those positions.
-            .Columns(0).Width = 0
-            .Columns(1).Width = 0
-            .Columns(2).Width = 0
+            .Columns(0).Width = .Columns(0).MinimumWidth
+            .Columns(1).Width = .Columns(1).MinimumWidth
+            .Columns(2).Width = .Columns(2).MinimumWidth
 
             .Columns(3).Width = 70
             .Columns(4).Width = 500

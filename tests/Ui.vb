@@ -15,6 +15,7 @@ Public Module Ui
     Private ReadOnly Fila As New BlockingCollection(Of Action)
     Private ReadOnly Campo As FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic).GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
     Private Relogio As System.Windows.Forms.Timer
+    Private ErroDeEvento As Exception
 
     Sub New()
         ' xunit's test domain names the test folder without the trailing separator that the
@@ -23,6 +24,7 @@ Public Module Ui
         If Not setup.ApplicationBase.EndsWith("/") Then setup.ApplicationBase &= "/"
         Dim t As New Thread(
             Sub()
+                AddHandler Application.ThreadException, Sub(o, e) ErroDeEvento = e.Exception
                 Relogio = New System.Windows.Forms.Timer With {.Interval = 30}
                 AddHandler Relogio.Tick, AddressOf Responder
                 Relogio.Start()
@@ -51,10 +53,15 @@ Public Module Ui
         Fila.Add(Sub()
                      Try
                          Mensagens.Clear()
+                         ErroDeEvento = Nothing
                          passo()
                          Application.DoEvents()
+                         If ErroDeEvento IsNot Nothing Then Throw New Exception("event handler failed", ErroDeEvento)
                      Catch ex As Exception
-                         erro = ex
+                         erro = If(ErroDeEvento IsNot Nothing, New Exception("event handler failed", ErroDeEvento), ex)
+                         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                             f.Dispose()
+                         Next
                      Finally
                          feito.Set()
                      End Try
@@ -67,6 +74,22 @@ Public Module Ui
     Friend Function Telas() As Global.Administradora.My.MyProject.MyForms
         Return Global.Administradora.My.MyProject.Forms
     End Function
+
+    ''' <summary>Raises a control's event as the user's action would (OnKeyPress, OnKeyDown, OnDoubleClick).</summary>
+    Public Sub Evento(ByVal controle As Control, ByVal metodo As String, ByVal args As EventArgs)
+        controle.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(controle, {args})
+    End Sub
+
+    ''' <summary>Calls the handlers of a control's event (DoubleClick ...), as the user's action raises it.</summary>
+    Public Sub Disparar(ByVal controle As Control, ByVal evento As String, ByVal args As EventArgs)
+        Dim chave = GetType(Control).GetField(evento & "Event", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim lista = CType(GetType(System.ComponentModel.Component).GetProperty("Events", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(controle), System.ComponentModel.EventHandlerList)
+        lista(chave)?.DynamicInvoke(controle, args)
+    End Sub
+
+    Public Sub Enter(ByVal controle As Control)
+        Evento(controle, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+    End Sub
 
     Public Function Base() As String
         Return AppDomain.CurrentDomain.BaseDirectory

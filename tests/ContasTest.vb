@@ -1,0 +1,43 @@
+Public Class ContasTest
+    <Fact>
+    Public Sub GravarListUpdateAndDeletePayable()
+        Banco.Novo()
+        Banco.Condominio("1", "Alfa")
+        Ui.Run(Sub()
+                   Dim f = Telas.Contas
+                   f.Show()
+                   f.ComboCondominios.SelectedItem = "Alfa"
+                   f.Vencimento.Value = New Date(2027, 1, 10)
+                   f.ValorDaConta.Text = "150,00"
+                   f.DescriçãoDaConta.Text = "Luz"
+                   f.ComboTipo.Text = "Consumo" : Ui.Enter(f.ComboTipo)
+                   f.ComboCategoria.Text = "Energia" : Ui.Enter(f.ComboCategoria)
+                   f.ComboFornecedor.Text = "CPFL" : Ui.Enter(f.ComboFornecedor)
+                   Assert.Contains("Conta Registrada com Sucesso.", Mensagens)
+                   f.Button6.PerformClick()
+                   Dim lista = Telas.ExplorarContas
+                   Assert.Equal(1, lista.DataGridView1.Rows.Count - If(lista.DataGridView1.AllowUserToAddRows, 1, 0))
+                   Assert.Equal("150,00", lista.DataGridView1.Rows(0).Cells(2).Value)
+                   lista.DataGridView1.Rows(0).Selected = True
+                   Ui.Disparar(lista.DataGridView1, "DoubleClick", EventArgs.Empty)
+                   Assert.Equal("Luz", f.DescriçãoDaConta.Text)
+                   Assert.Equal(New Date(2027, 1, 10), f.Vencimento.Value.Date)
+                   f.ValorDaConta.Text = "175,00"
+                   f.Button4.PerformClick()
+               End Sub)
+        Assert.Equal(1L, Banco.Valor("select count(*) from contaspagar"))
+        Assert.Equal(175.0, Banco.Valor("select valor from contaspagar where fornecedor='CPFL' and tipoconta='Consumo' and categoria='Energia'"))
+        Assert.Equal("CPFL", Banco.Valor("select fornecedor from fornecedores"))
+        Assert.Equal("Consumo", Banco.Valor("select tipoconta from tipoconta"))
+        Assert.Equal("Energia", Banco.Valor("select categoriaconta from categoria"))
+        Ui.Run(Sub()
+                   Telas.Contas.Button6.PerformClick()
+                   Dim lista = Telas.ExplorarContas
+                   lista.DataGridView1.Rows(0).Selected = True
+                   lista.Button3.PerformClick()
+                   lista.Close()
+                   Telas.Contas.Close()
+               End Sub)
+        Assert.Equal(0L, Banco.Valor("select count(*) from contaspagar"))
+    End Sub
+End Class
