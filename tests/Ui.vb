@@ -91,6 +91,11 @@ Public Module Ui
         Evento(controle, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub
 
+    ''' <summary>The grid's data rows as the user sees them, each as text joined by "|".</summary>
+    Public Function Linhas(ByVal grade As DataGridView) As List(Of String)
+        Return grade.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.FormattedValue))).ToList()
+    End Function
+
     Public Function Base() As String
         Return AppDomain.CurrentDomain.BaseDirectory
     End Function
