@@ -7,7 +7,7 @@ CREATE TABLE parâmetros (empresa TEXT, nomeempresa TEXT, bloco TEXT, unidade TE
 INSERT INTO parâmetros (empresa) VALUES ('');
 CREATE TABLE mensagem (mensagem TEXT);
 CREATE TABLE índices (ano TEXT, mês TEXT, índice DOUBLE);
-CREATE TABLE lançamentos (empresa TEXT COLLATE NOCASE, bloco TEXT COLLATE NOCASE, unidade TEXT COLLATE NOCASE, lançamento TEXT COLLATE NOCASE, valor MONEY, data DATETIME);
+CREATE TABLE lançamentos (empresa TEXT COLLATE NOCASE, bloco TEXT COLLATE NOCASE, unidade TEXT COLLATE NOCASE, data DATETIME, lançamento TEXT COLLATE NOCASE, valor MONEY);
 CREATE TABLE contaspagar (contador INTEGER PRIMARY KEY AUTOINCREMENT, empresa TEXT COLLATE NOCASE, descrição TEXT COLLATE NOCASE, vencimento DATETIME, valor MONEY, fornecedor TEXT, tipoconta TEXT, categoria TEXT, pagamento DATETIME, cheque TEXT);
 CREATE TABLE categoria (categoriaconta TEXT COLLATE NOCASE, nivel TEXT, valor MONEY);
 CREATE TABLE fornecedores (fornecedor TEXT COLLATE NOCASE);

@@ -18,7 +18,7 @@ Public Class ContasTest
                    Dim lista = Telas.ExplorarContas
                    Assert.Equal(1, lista.DataGridView1.Rows.Count - If(lista.DataGridView1.AllowUserToAddRows, 1, 0))
                    Assert.Equal("150,00", lista.DataGridView1.Rows(0).Cells(2).Value)
-                   lista.DataGridView1.Rows(0).Selected = True
+                   lista.DataGridView1.ClearSelection() : lista.DataGridView1.Rows(0).Selected = True
                    Ui.Disparar(lista.DataGridView1, "DoubleClick", EventArgs.Empty)
                    Assert.Equal("Luz", f.DescriçãoDaConta.Text)
                    Assert.Equal(New Date(2027, 1, 10), f.Vencimento.Value.Date)
@@ -33,7 +33,7 @@ Public Class ContasTest
         Ui.Run(Sub()
                    Telas.Contas.Button6.PerformClick()
                    Dim lista = Telas.ExplorarContas
-                   lista.DataGridView1.Rows(0).Selected = True
+                   lista.DataGridView1.ClearSelection() : lista.DataGridView1.Rows(0).Selected = True
                    lista.Button3.PerformClick()
                    lista.Close()
                    Telas.Contas.Close()
