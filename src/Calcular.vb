@@ -314,11 +314,12 @@ Public Class Calcular
         End If
         MySql = " update   unidades set email=?"
         Dim bloco As String
+        Dim unidade As String = "" & Financeiro.DataGridView1.SelectedRows.Item(0).Cells(1).Value
         If ws_tipoUnidade = "1" Then
             bloco = "0" & Financeiro.DataGridView1.SelectedRows.Item(0).Cells(0).Value
         Else
             bloco = "" & Financeiro.DataGridView1.SelectedRows.Item(0).Cells(0).Value
-
+            unidade = "0" & unidade
         End If
         MySql = MySql & " where bloco =?"
         MySql = MySql & " and unidade =?"
@@ -328,7 +329,7 @@ Public Class Calcular
             cmd = New OleDbCommand(MySql, Conexao)
             cmd.Parameters.AddWithValue("?", email.Text)
             cmd.Parameters.AddWithValue("?", bloco)
-            cmd.Parameters.AddWithValue("?", "" & Financeiro.DataGridView1.SelectedRows.Item(0).Cells(1).Value)
+            cmd.Parameters.AddWithValue("?", unidade)
             cmd.Parameters.AddWithValue("?", ws_CodEMp)
 
             cmd.Connection.Open()
@@ -377,7 +378,7 @@ Public Class Calcular
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         ' Clears the copy address and the EmailLote flag before the dialog opens, so values from
         ' an earlier send are not reused.
-        ws_emailcópia.Text = ""
+        Modulo.ws_EmailCópia = ""
         EmailLote = False
 
         If Trim(email.Text) = "" Then
@@ -386,11 +387,12 @@ Public Class Calcular
         End If
         MySql = " update   unidades set email=?"
         Dim bloco As String
+        Dim unidade As String = "" & Financeiro.DataGridView1.SelectedRows.Item(0).Cells(1).Value
         If ws_tipoUnidade = "1" Then
             bloco = "0" & Financeiro.DataGridView1.SelectedRows.Item(0).Cells(0).Value
         Else
             bloco = "" & Financeiro.DataGridView1.SelectedRows.Item(0).Cells(0).Value
-
+            unidade = "0" & unidade
         End If
         MySql = MySql & " where bloco =?"
         MySql = MySql & " and unidade =?"
@@ -401,7 +403,7 @@ Public Class Calcular
             cmd = New OleDbCommand(MySql, Conexao)
             cmd.Parameters.AddWithValue("?", email.Text)
             cmd.Parameters.AddWithValue("?", bloco)
-            cmd.Parameters.AddWithValue("?", "" & Financeiro.DataGridView1.SelectedRows.Item(0).Cells(1).Value)
+            cmd.Parameters.AddWithValue("?", unidade)
             cmd.Parameters.AddWithValue("?", ws_CodEMp)
 
             cmd.Connection.Open()

@@ -127,8 +127,8 @@ Public Class Email
 
 
                     ws_origem = App_Path() & "\Boletos\" & NumeroBoleto & ".pdf"
-                    ' The Enviados subfolder must already exist, otherwise the copy fails and only
-                    ' the message box reports it.
+                    ' The condominium's Enviados subfolder is created when missing.
+                    System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(ws_destino))
                     System.IO.File.Copy(ws_origem, ws_destino)
 
 
