@@ -128,7 +128,7 @@ Public Class Email
 
                     ws_origem = App_Path() & "\Boletos\" & NumeroBoleto & ".pdf"
                     ' The condominium's Enviados subfolder is created when missing.
-                    System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(ws_destino))
+                    System.IO.Directory.CreateDirectory(App_Path() & "\Boletos\" & "Enviados\" & pasta)
                     System.IO.File.Copy(ws_origem, ws_destino)
 
 

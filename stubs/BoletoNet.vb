@@ -91,7 +91,7 @@ Namespace Global.BoletoNet
             DataVencimento = vencimento
             ValorBoleto = valor
             Me.Carteira = carteira
-            NossoNumero = nossoNumero
+            Me.NossoNumero = nossoNumero
             Me.Cedente = cedente
             EspecieDocumento = especie
         End Sub
@@ -107,10 +107,10 @@ Namespace Global.BoletoNet
             If Sacado Is Nothing OrElse Trim(Sacado.Nome) = "" Then Throw New Exception("Sacado não informado.")
             If CodigoBanco = 341 Then
                 If Not Codigos.Numerico(cb.Conta, 5) Then Throw New Exception("Conta inválida: " & cb.Conta)
-                If Not Codigos.Numerico(NossoNumero, 8) Then Throw New Exception("Nosso número deve ter até 8 dígitos.")
+                If Not Codigos.Numerico(NossoNumero, 8) Then Throw New Exception("Nosso número deve ter até 8 dígitos: " & NossoNumero)
             ElseIf CodigoBanco = 104 Then
                 If Not Codigos.Numerico(cb.Conta, 6) Then Throw New Exception("Código do cedente inválido: " & cb.Conta)
-                If Not Codigos.Numerico(NossoNumero, 15) Then Throw New Exception("Nosso número deve ter até 15 dígitos.")
+                If Not Codigos.Numerico(NossoNumero, 15) Then Throw New Exception("Nosso número deve ter até 15 dígitos: " & NossoNumero)
             Else
                 Throw New Exception("Banco " & CodigoBanco & " não implementado.")
             End If

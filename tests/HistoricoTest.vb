@@ -2,12 +2,14 @@ Public Class HistoricoTest
     <Fact>
     Public Sub CorrigirHistoricoAndBalancetesRewriteCondominium6Occurrences()
         Banco.Novo()
-        For Each item In {"CorrigirHistóricoToolStripMenuItem", "BalancetesToolStripMenuItem"}
+        Dim itens As New List(Of Func(Of Global.Administradora.Administradora, ToolStripMenuItem)) From {
+            Function(m) m.CorrigirHistóricoToolStripMenuItem, Function(m) m.BalancetesToolStripMenuItem}
+        For Each item In itens
             Banco.Exec("delete from boletos; insert into boletos (empresa,bloco,unidade,numdoc,ocorrências) values ('6','1','101','X1','JOSÉ DA SILVA S/A'),('1','1','101','X1','JOSÉ DA SILVA S/A')")
             Ui.Run(Sub()
                        Dim menu = Telas.Administradora
                        menu.Show()
-                       CType(CallByName(menu, item, CallType.Get), ToolStripMenuItem).PerformClick()
+                       item(menu).PerformClick()
                        Assert.Contains("Operação Concluída.", Mensagens)
                        menu.Hide()
                    End Sub)
