@@ -116,7 +116,7 @@ Public Class Email
 
 
                 Dim ws_origem As String
-                Dim ws_destino As String = App_Path() & "\Boletos\" & "Enviados\" & pasta & NumeroBoleto & ".pdf"
+                Dim ws_destino As String = App_Path() & "\boletos\" & "Enviados\" & pasta & NumeroBoleto & ".pdf"
                 Try
 
                     ' File.Copy without overwrite throws if the target exists, so the old copy is
@@ -126,9 +126,9 @@ Public Class Email
                     End If
 
 
-                    ws_origem = App_Path() & "\Boletos\" & NumeroBoleto & ".pdf"
+                    ws_origem = App_Path() & "\boletos\" & NumeroBoleto & ".pdf"
                     ' The condominium's Enviados subfolder is created when missing.
-                    System.IO.Directory.CreateDirectory(App_Path() & "\Boletos\" & "Enviados\" & pasta)
+                    System.IO.Directory.CreateDirectory(App_Path() & "\boletos\Enviados\" & pasta)
                     System.IO.File.Copy(ws_origem, ws_destino)
 
 

@@ -659,7 +659,9 @@ L0:
         Dim HtmlArquivo As String = GerarImagem(path)
         '
         Dim doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 50, 10, 10, 0)
-        iTextSharp.text.pdf.PdfWriter.GetInstance(doc, New FileStream(Novopath, FileMode.Create))
+        ' iTextSharp.LGPLv2.Core leaves the file open when the document closes, so it is closed here.
+        Dim pdf As New FileStream(Novopath, FileMode.Create)
+        iTextSharp.text.pdf.PdfWriter.GetInstance(doc, pdf)
         doc.Open()
         Dim image As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(HtmlArquivo)
         ' A4 is 595 × 842 points. With margins 50/10/10/0, the 494 × 785 image ends at 544 across
@@ -667,6 +669,7 @@ L0:
         image.ScaleAbsolute(494, 785)
         doc.Add(image)
         doc.Close()
+        pdf.Close()
 
         ' Only "S" opens the PDF with the program Windows associates with .pdf. Any other value
         ' just saves it.
@@ -827,12 +830,15 @@ L0:
         Dim HtmlArquivo As String = GerarImagem(path)
         '
         Dim doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 50, 10, 10, 0)
-        iTextSharp.text.pdf.PdfWriter.GetInstance(doc, New FileStream(Novopath, FileMode.Create))
+        ' iTextSharp.LGPLv2.Core leaves the file open when the document closes, so it is closed here.
+        Dim pdf As New FileStream(Novopath, FileMode.Create)
+        iTextSharp.text.pdf.PdfWriter.GetInstance(doc, pdf)
         doc.Open()
         Dim image As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(HtmlArquivo)
         image.ScaleAbsolute(494, 785)
         doc.Add(image)
         doc.Close()
+        pdf.Close()
 
         If Visualizar = "S" Then
             System.Diagnostics.Process.Start(Novopath)

@@ -5,6 +5,7 @@ Public Class InicioTest
     Public Sub StartOpensMenuAndCreatesBoletosFolders()
         If Directory.Exists(Base() & "boletos") Then Directory.Delete(Base() & "boletos", True)
         Ui.Run(Sub()
+                   Telas.Administradora.Dispose()
                    Dim tipo = GetType(Global.Administradora.Administradora).Assembly.GetType("Administradora.My.MyApplication")
                    Dim app = Activator.CreateInstance(tipo, True)
                    tipo.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)

@@ -10,6 +10,10 @@ Imports System.Threading
 ''' </summary>
 Public Module Ui
     Public ReadOnly Mensagens As New List(Of String)
+    ''' <summary>What the user does in the next modal windows that are not message boxes.</summary>
+    Public ReadOnly Acoes As New Queue(Of Action(Of Form))
+    Private ReadOnly EmUso As New HashSet(Of Form)
+    Private ReadOnly Atendidas As New HashSet(Of Form)
     ''' <summary>Answers for the next modal windows; Yes when empty.</summary>
     Public ReadOnly Respostas As New Queue(Of DialogResult)
     Private ReadOnly Fila As New BlockingCollection(Of Action)
@@ -38,10 +42,31 @@ Public Module Ui
     End Sub
 
     Private Sub Responder(ByVal sender As Object, ByVal e As EventArgs)
+        ' A dialog shown again keeps its last DialogResult under Mono, so the windows already
+        ' answered are remembered until they hide.
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
-                Mensagens.Add(If(Campo.DeclaringType.IsInstanceOfType(f), CStr(Campo.GetValue(f)), f.Text))
-                f.DialogResult = If(Respostas.Count > 0, Respostas.Dequeue(), DialogResult.Yes)
+            If f.Modal AndAlso f.Visible AndAlso Not EmUso.Contains(f) AndAlso Atendidas.Add(f) Then
+                Dim aoEsconder As EventHandler = Nothing
+                aoEsconder = Sub(o, a)
+                                 If f.Visible Then Return
+                                 Atendidas.Remove(f)
+                                 RemoveHandler f.VisibleChanged, aoEsconder
+                             End Sub
+                AddHandler f.VisibleChanged, aoEsconder
+                Dim caixa = Campo.DeclaringType.IsInstanceOfType(f)
+                Mensagens.Add(If(caixa, CStr(Campo.GetValue(f)), f.Text))
+                If Not caixa AndAlso Acoes.Count > 0 Then
+                    ' Run from the window's own message loop, not inside this tick, so that the
+                    ' message boxes it opens are answered too.
+                    EmUso.Add(f)
+                    Dim acao = Acoes.Dequeue()
+                    f.BeginInvoke(New Action(Sub()
+                                                 acao(f)
+                                                 EmUso.Remove(f)
+                                             End Sub))
+                Else
+                    f.DialogResult = If(Respostas.Count > 0, Respostas.Dequeue(), DialogResult.Yes)
+                End If
             End If
         Next
     End Sub
@@ -54,6 +79,8 @@ Public Module Ui
                      Try
                          Mensagens.Clear()
                          ErroDeEvento = Nothing
+                         ' Every job runs behind the menu window, whose Load reads the settings.
+                         If Global.Administradora.Modulo.arquivoini Is Nothing Then Telas.Administradora.Show()
                          passo()
                          Application.DoEvents()
                          If ErroDeEvento IsNot Nothing Then Throw New Exception("event handler failed", ErroDeEvento)
@@ -66,7 +93,7 @@ Public Module Ui
                          feito.Set()
                      End Try
                  End Sub)
-        If Not feito.Wait(120000) Then Throw New TimeoutException("UI step did not finish")
+        If Not feito.Wait(120000) Then Throw New TimeoutException("UI step did not finish; windows so far: " & String.Join(" | ", Mensagens.ToArray()))
         If erro IsNot Nothing Then Throw New Exception("UI step failed", erro)
     End Sub
 
