@@ -50,7 +50,7 @@ Namespace Global.System.Data.OleDb
             Dim partes As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
             For Each parte In ConnectionString.Split(";"c)
                 Dim i = parte.IndexOf("="c)
-                If i > 0 Then partes(parte.Substring(0, i).Trim()) = parte.Substring(i + 1).Trim().Trim(""""c)
+                If i > 0 Then partes(parte.Substring(0, i).Trim()) = parte.Substring(i + 1).Trim().Trim(""""c, "'"c)
             Next
             Dim caminho = Caminhos.Resolver(partes("Data Source"))
             Dim extras As String = Nothing
