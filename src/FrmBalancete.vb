@@ -88,7 +88,7 @@ Public Class FrmBalancete
 
         ' Group '99' is left out because the standard lines from Button6 use it, so regenerating
         ' keeps them and their edited values.
-        MySql = " delete * from balancetes where empresa ='" & ws_CodEMp & "' and grupo <> '99' and  data between #" & Format(DataInicial.Value, "dd/MM/yyyy") & "# and #" & Format(DataFinal.Value, "dd/MM/yyyy") & "#"
+        MySql = " delete * from balancetes where empresa ='" & ws_CodEMp & "' and grupo <> '99' and  data between #" & Format(DataInicial.Value, "MM/dd/yyyy") & "# and #" & Format(DataFinal.Value, "MM/dd/yyyy") & "#"
         Try
             Conexao = New OleDbConnection(ConnectionString)
             If Conexao.State = ConnectionState.Closed Then
@@ -100,7 +100,7 @@ Public Class FrmBalancete
             MsgBox("Erro Excluindo Dados do Balancete: " & Err.Description)
         End Try
         ConexaoSite = New OleDbConnection(ConnectionStringEmpresas)
-        MySql = "select * from pagamento where pagamento between #" & Format(DataInicial.Value, "dd/MM/yyyy") & "# and #" & Format(DataFinal.Value, "dd/MM/yyyy") & "# order by ccusto"
+        MySql = "select * from pagamento where pagamento between #" & Format(DataInicial.Value, "MM/dd/yyyy") & "# and #" & Format(DataFinal.Value, "MM/dd/yyyy") & "# order by ccusto"
         cmd = New OleDbCommand(MySql, ConexaoSite)
         Try
             cmd.Connection.Open()
@@ -271,7 +271,7 @@ Public Class FrmBalancete
         MySql = MySql & " valor =?,tipo=?,"
         ' Rows are matched by company, date and description. Every line sharing those three values
         ' is updated, and Seq is never changed here.
-        MySql = MySql & " grupo=?,ccusto=?  where empresa ='" & ws_CodEMp & "' and data=#" & TxtData.Value & "# "
+        MySql = MySql & " grupo=?,ccusto=?  where empresa ='" & ws_CodEMp & "' and data=#" & Format(TxtData.Value, "MM/dd/yyyy") & "# "
         MySql = MySql & " and descrição=?"
         Try
             Conexao = New OleDb.OleDbConnection(ConnectionString)
@@ -328,7 +328,7 @@ Public Class FrmBalancete
             If MsgBox("Confirma Exclusão do Lançamento?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
             ' Matching is by company, date and description, not by the selected row alone. Lines
             ' sharing the same date and description are all removed together.
-            MySql = " delete  from  balancetes where empresa ='" & ws_CodEMp & "' and data=#" & Trim(DataGridView1.SelectedRows(0).Cells(1).Value) & "# "
+            MySql = " delete  from  balancetes where empresa ='" & ws_CodEMp & "' and data=#" & Format(DataGridView1.SelectedRows(0).Cells(1).Value, "MM/dd/yyyy") & "# "
             MySql = MySql & " and descrição=?"
             Try
                 Conexao = New OleDb.OleDbConnection(ConnectionString)
@@ -474,7 +474,7 @@ Public Class FrmBalancete
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         If MsgBox("Confirma Exclusão do Lançamento com Valor Zero?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
         MySql = " delete  * from Balancetes where "
-        MySql = MySql & " empresa = '" & ws_CodEMp & "' and data =#" & Format(DataFinal.Value, "dd/MM/yyyy") & "# and valor =0 "
+        MySql = MySql & " empresa = '" & ws_CodEMp & "' and data =#" & Format(DataFinal.Value, "MM/dd/yyyy") & "# and valor =0 "
         Try
             Conexao = New OleDb.OleDbConnection(ConnectionString)
             If Conexao.State = ConnectionState.Closed Then

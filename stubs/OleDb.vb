@@ -339,7 +339,7 @@ Namespace Global.System.Data.OleDb
         Function Preparar(ByVal cmd As OleDbCommand) As SqliteCommand
             Dim con = cmd.Connection
             Dim colunas As New List(Of String)
-            Dim sql = Traduzir(cmd.CommandText, colunas)
+            Dim sql = Traduzir(cmd.CommandText, colunas, con)
             Dim c = con.Sqlite.CreateCommand()
             c.CommandText = sql
             For i = 0 To cmd.Parameters.Count - 1
@@ -352,7 +352,7 @@ Namespace Global.System.Data.OleDb
 
         ' Replaces "delete * from", #date# literals and ? marks outside quotes, and notes the
         ' column each ? is compared with or inserted into.
-        Function Traduzir(ByVal sql As String, ByVal colunas As List(Of String)) As String
+        Function Traduzir(ByVal sql As String, ByVal colunas As List(Of String), ByVal con As OleDbConnection) As String
             sql = Regex.Replace(sql, "delete\s+\*\s+from", "delete from", RegexOptions.IgnoreCase)
             Dim insert = Regex.Match(sql, "^\s*insert\s+into\s+[^(]+\(([^)]*)\)\s*values\s*\((.*)\)\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             Dim valoresInsert As New List(Of String)
@@ -363,7 +363,15 @@ Namespace Global.System.Data.OleDb
                     For Each ch In valores(i)
                         If ch = "?"c Then valoresInsert.Add(nomes(i).Trim())
                     Next
+                    ' A text literal put in a date column is read as Jet reads it, by the locale.
+                    Dim literal = Regex.Match(valores(i), "^\s*'([^']*)'\s*$")
+                    Dim tipo = TipoDaColuna(con, sql, nomes(i).Trim())
+                    Dim d As Date
+                    If literal.Success AndAlso (tipo.Contains("DATE") OrElse tipo.Contains("TIME")) AndAlso Date.TryParse(literal.Groups(1).Value, BR, DateTimeStyles.None, d) Then
+                        valores(i) = "'" & d.ToString(FormatoData) & "'"
+                    End If
                 Next
+                sql = sql.Substring(0, insert.Groups(2).Index) & String.Join(",", valores) & sql.Substring(insert.Groups(2).Index + insert.Groups(2).Length)
             End If
             Dim r As New StringBuilder
             Dim n = 0
