@@ -32,6 +32,14 @@ Public Class Correio
         Return Directory.GetFiles(novos).OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Select(Function(f) File.ReadAllText(f)).ToList()
     End Function
 
+    ''' <summary>The body of a single-part message, decoded when it was sent in base64.</summary>
+    Public Shared Function Corpo(ByVal mensagem As String) As String
+        Dim i = mensagem.IndexOf(vbLf & vbLf)
+        Dim texto = mensagem.Substring(i + 2)
+        If Not mensagem.Substring(0, i).Contains("Content-Transfer-Encoding: base64") Then Return texto
+        Return Text.Encoding.UTF8.GetString(Convert.FromBase64String(texto.Replace(vbLf, "").Replace(vbCr, "")))
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Servidor.HasExited Then Servidor.Kill()
         Servidor.WaitForExit()
