@@ -32,9 +32,6 @@ Namespace Global.System.Data.OleDb
             SqliteFunction.RegisterFunction(GetType(JetVal))
         End Sub
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal connectionString As String)
             Me.ConnectionString = connectionString
         End Sub
@@ -143,18 +140,9 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbCommand
-        Implements IDisposable
-
         Public Property CommandText As String
         Public Property Connection As OleDbConnection
         Public ReadOnly Property Parameters As New OleDbParameterCollection
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal sql As String)
-            CommandText = sql
-        End Sub
 
         Public Sub New(ByVal sql As String, ByVal connection As OleDbConnection)
             CommandText = sql
@@ -177,9 +165,6 @@ Namespace Global.System.Data.OleDb
             End If
             Return New OleDbDataReader(Jet.Preparar(Me).ExecuteReader(behavior))
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
     Public Class OleDbDataReader
@@ -225,12 +210,6 @@ Namespace Global.System.Data.OleDb
         Public Function GetName(ByVal i As Integer) As String
             Return dr.GetName(i)
         End Function
-
-        Public ReadOnly Property IsClosed As Boolean
-            Get
-                Return dr.IsClosed
-            End Get
-        End Property
 
         Public Sub Close()
             dr.Close()

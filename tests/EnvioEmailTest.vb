@@ -19,7 +19,7 @@ Public Class EnvioEmailTest
         Using smtp As New Correio
             Try
                 Ui.Run(Sub()
-                           Telas.Boletos.Show()
+                           Telas.Administradora.GerarBoletosToolStripMenuItem.PerformClick()
                            Telas.Boletos.CheckBalancete.Checked = True
                            Dim f = Telas.Financeiro
                            f.Show()
