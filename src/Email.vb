@@ -102,7 +102,7 @@ Public Class Email
             If EmailTipo = "Morador" Then
             Else
                 ' Codes 1, 4 and 5 get their own folders. For example, code 4 with slip 123 goes
-                ' to Boletos\Enviados\CondominioB\123.pdf.
+                ' to boletos\Enviados\CondominioB\123.pdf.
                 Select Case ws_CodEMp
                     Case 1
                         pasta = "CondominioA\"
