@@ -64,6 +64,19 @@ Public Module Banco
              "values ('" & codigo & "','" & nome & "','Rua A, 1','Centro','Santos','SP','11000-000','11.222.333/0001-81','','','','','','','\cond" & codigo & ".mdb','','','','','','10','" & tipo & "','" & banco & "',0)")
     End Sub
 
+    ''' <summary>Condominium Alfa (units padded "0101"), Ana Souza's unit and her open slip 12345678.</summary>
+    Public Sub SlipAberto(ByVal email As String, ByVal vencto As String, ByVal valor As Integer)
+        Novo()
+        Condominio("1", "Alfa", "2 - XX-XX")
+        Unidade("1", "1", "0101", "Ana Souza", email)
+        Exec("insert into boletos (empresa,bloco,unidade,morador,vencto,numdoc,valor) values ('1','1','101','Ana Souza','" & vencto & "','12345678'," & valor & ")")
+    End Sub
+
+    ''' <summary>The slip fields of condominium Alfa, with the bank code given as SQL (null for none).</summary>
+    Public Sub DadosBancarios(ByVal codigoBanco As String)
+        Exec("update empresas set codbanco=" & codigoBanco & ",agencia='0057',conta='12345',dcconta='7',carteira='109'")
+    End Sub
+
     Public Sub Unidade(ByVal empresa As String, ByVal bloco As String, ByVal unidade As String, ByVal morador As String, Optional ByVal email As String = "", Optional ByVal correio As String = "1")
         Exec("insert into unidades (empresa,bloco,unidade,código,pessoa,morador,endereço,bairro,cidade,cep,estado,fone,proprietário,propendereço,propcidade,propbairro,propcep,propestado,propfone,cpf,email,tipocadastro,valormensal,senha) " &
              "values ('" & empresa & "','" & bloco & "','" & unidade & "','1','F','" & morador & "','Rua A, 1','Centro','Santos','11000-000','SP','','','','','','','','','529.982.247-25','" & email & "','" & correio & "',100,'abc')")

@@ -8,11 +8,8 @@ Public Class EnvioEmailTest
 
     <Fact>
     Public Sub SlipGoesToUnitWithCopyTickedDocumentsAndArchive()
-        Banco.Novo()
-        Banco.Condominio("1", "Alfa", "2 - XX-XX")
-        Banco.Exec("update empresas set codbanco='341',agencia='0057',conta='12345',dcconta='7',carteira='109'")
-        Banco.Unidade("1", "1", "0101", "Ana Souza", "ana@exemplo.test;copia@exemplo.test")
-        Banco.Exec("insert into boletos (empresa,bloco,unidade,morador,vencto,numdoc,valor) values ('1','1','101','Ana Souza','2027-01-10 00:00:00','12345678',500)")
+        Banco.SlipAberto("ana@exemplo.test;copia@exemplo.test", "2027-01-10 00:00:00", 500)
+        Banco.DadosBancarios("'341'")
         File.WriteAllText(Base() & "balancete.pdf", "%PDF-1.4 balancete")
         If Directory.Exists(Base() & "boletos/Enviados/CondominioA") Then Directory.Delete(Base() & "boletos/Enviados/CondominioA", True)
         Dim ini = File.ReadAllText(Base() & "administradora.ini")
@@ -21,21 +18,8 @@ Public Class EnvioEmailTest
                 Ui.Run(Sub()
                            Telas.Administradora.GerarBoletosToolStripMenuItem.PerformClick()
                            Telas.Boletos.CheckBalancete.Checked = True
-                           Dim f = Telas.Financeiro
-                           f.Show()
-                           f.ComboCondominios.SelectedItem = "Alfa"
-                           f.Dodia.Checked = False
-                           f.Button1.PerformClick()
-                           f.DataGridView1.Rows(0).Selected = True
-                           f.Button2.PerformClick()
-                           Dim c = Telas.Calcular
-                           Try
-                               c.Button3.PerformClick()
-                           Catch semVisualizador As ComponentModel.Win32Exception
-                               ' The PDF was written; no PDF viewer opens it here, so Gerar Boleto
-                               ' stops before enabling the send button, as it would after the viewer.
-                               c.Button7.Enabled = True
-                           End Try
+                           Dim c = Ui.AbrirCalcular()
+                           Ui.GerarBoleto(c)
                            Enviar(c)
                            Assert.Contains("E-mail Enviado Com Sucesso", Mensagens)
                            Telas.Boletos.CheckBalancete.Checked = False
@@ -44,7 +28,7 @@ Public Class EnvioEmailTest
                            File.WriteAllText(Base() & "administradora.ini", New Regex("smtp=127.0.0.1").Replace(ini, "smtp=", 1))
                            Enviar(c)
                            Assert.Contains("Informe o nome do servidor SMTP no Estoque,ini.", Mensagens)
-                           c.Close() : f.Close() : Telas.Boletos.Close()
+                           c.Close() : Telas.Financeiro.Close() : Telas.Boletos.Close()
                        End Sub)
             Finally
                 File.WriteAllText(Base() & "administradora.ini", ini)

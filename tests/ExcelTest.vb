@@ -11,13 +11,7 @@ Public Class ExcelTest
             New Object() {"1", "101", vazio, vazio, vazio, vazio, vazio, vazio, vazio, 50.5},
             New Object() {"2", "5", vazio, vazio, vazio, vazio, vazio, vazio, vazio, 30}})
         Ui.Run(Sub()
-                   Dim u = Telas.Unidades
-                   u.Show()
-                   u.ComboCondominios.SelectedItem = "Alfa"
-                   u.TxtBloco.Text = "1" : u.txtUnidade.Text = "101"
-                   u.Button2.PerformClick()
-                   u.Button5.PerformClick()
-                   Dim l = Telas.Lançamentos
+                   Dim l = Ui.AbrirLancamentos("1", "101")
                    l.DataDia.Value = New Date(2027, 1, 5)
                    l.Tipos.SelectedItem = "FUNDO DE RESERVA"
                    l.Button3.PerformClick()
@@ -27,7 +21,7 @@ Public Class ExcelTest
                    Assert.Equal(2, Ui.Linhas(x.DataGridView1).Count)
                    x.Button4.PerformClick()
                    Assert.Contains("Encontrado Fim de Arquivo. Valor Total Processado: R$ 80,50", Mensagens)
-                   x.Close() : l.Close() : u.Close()
+                   x.Close() : l.Close() : Telas.Unidades.Close()
                End Sub)
         Dim t = Banco.Tabela("select bloco, unidade, lançamento, valor, data from lançamentos order by bloco")
         Assert.Equal({"1", "101", "FUNDO DE RESERVA", 50.5D, New Date(2027, 1, 5)}, t.Rows(0).ItemArray)

@@ -1,26 +1,12 @@
 Public Class GerarBoletoTest
     Private Shared Sub Gerar(ByVal codigoBanco As String)
-        Banco.Novo()
-        Banco.Condominio("1", "Alfa", "2 - XX-XX")
-        Banco.Exec("update empresas set codbanco=" & codigoBanco & ",agencia='0057',conta='12345',dcconta='7',carteira='109'")
-        Banco.Unidade("1", "1", "0101", "Ana Souza", "ana@exemplo.test")
-        Banco.Exec("insert into boletos (empresa,bloco,unidade,morador,vencto,numdoc,valor) values ('1','1','101','Ana Souza','2027-01-10 00:00:00','12345678',500)")
+        Banco.SlipAberto("ana@exemplo.test", "2027-01-10 00:00:00", 500)
+        Banco.DadosBancarios(codigoBanco)
         File.Delete(Base() & "boletos/12345678.pdf")
-        Dim f = Telas.Financeiro
-        f.Show()
-        f.ComboCondominios.SelectedItem = "Alfa"
-        f.Dodia.Checked = False
-        f.Button1.PerformClick()
-        f.DataGridView1.ClearSelection()
-        f.DataGridView1.Rows(0).Selected = True
-        f.Button2.PerformClick()
-        Try
-            Telas.Calcular.Button3.PerformClick()
-        Catch semVisualizador As ComponentModel.Win32Exception
-            ' Process.Start of the PDF: no PDF viewer on this machine.
-        End Try
-        Telas.Calcular.Close()
-        f.Close()
+        Dim c = Ui.AbrirCalcular()
+        Ui.GerarBoleto(c)
+        c.Close()
+        Telas.Financeiro.Close()
     End Sub
 
     Private Shared Function Modulo10(ByVal n As String) As Integer

@@ -6,13 +6,7 @@ Public Class LancamentosTest
         Banco.Unidade("1", "1", "101", "Ana Souza")
         Banco.Exec("insert into lançamentos (empresa,bloco,unidade,lançamento,valor,data) values ('1','1','102','FUNDO DE MELHORIAS',30,'2027-01-05 00:00:00')")
         Ui.Run(Sub()
-                   Dim u = Telas.Unidades
-                   u.Show()
-                   u.ComboCondominios.SelectedItem = "Alfa"
-                   u.TxtBloco.Text = "1" : u.txtUnidade.Text = "101"
-                   u.Button2.PerformClick()
-                   u.Button5.PerformClick()
-                   Dim f = Telas.Lançamentos
+                   Dim f = Ui.AbrirLancamentos("1", "101")
                    f.DataDia.Value = New Date(2027, 1, 5)
                    f.Tipos.SelectedItem = "FUNDO DE RESERVA"
                    f.Valor.Text = "50"
@@ -31,7 +25,7 @@ Public Class LancamentosTest
                    f.Button4.PerformClick()
                    Assert.Contains("Operação Concluída.", Mensagens)
                    f.Close()
-                   u.Close()
+                   Telas.Unidades.Close()
                End Sub)
         Assert.Equal(0L, Banco.Valor("select count(*) from lançamentos"))
     End Sub

@@ -123,6 +123,40 @@ Public Module Ui
         Return grade.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.FormattedValue))).ToList()
     End Function
 
+    ''' <summary>Financeiro > Todos for Alfa, first slip selected, Boleto: the Calcular window.</summary>
+    Public Function AbrirCalcular() As Global.Administradora.Calcular
+        Dim f = Telas.Financeiro
+        f.Show()
+        f.ComboCondominios.SelectedItem = "Alfa"
+        f.Dodia.Checked = False
+        f.Button1.PerformClick()
+        f.DataGridView1.ClearSelection()
+        f.DataGridView1.Rows(0).Selected = True
+        f.Button2.PerformClick()
+        Return Telas.Calcular
+    End Function
+
+    ''' <summary>Calcular's Gerar Boleto. The PDF is written; no PDF viewer opens it here, so Gerar
+    ''' Boleto stops before enabling the send button, which is enabled as it would be after the viewer.</summary>
+    Public Sub GerarBoleto(ByVal c As Global.Administradora.Calcular)
+        Try
+            c.Button3.PerformClick()
+        Catch semVisualizador As ComponentModel.Win32Exception
+            c.Button7.Enabled = True
+        End Try
+    End Sub
+
+    ''' <summary>Cadastro > Unidades for Alfa, the unit found by Localizar, Lançamentos.</summary>
+    Public Function AbrirLancamentos(ByVal bloco As String, ByVal unidade As String) As Global.Administradora.Lançamentos
+        Dim u = Telas.Unidades
+        u.Show()
+        u.ComboCondominios.SelectedItem = "Alfa"
+        u.TxtBloco.Text = bloco : u.txtUnidade.Text = unidade
+        u.Button2.PerformClick()
+        u.Button5.PerformClick()
+        Return Telas.Lançamentos
+    End Function
+
     Public Function Base() As String
         Return AppDomain.CurrentDomain.BaseDirectory
     End Function
