@@ -17,7 +17,7 @@ Public Class CondominiosTest
                    Assert.Contains("Registro Atualizado.", Mensagens)
                    f.Close()
                End Sub)
-        Assert.Equal("2", Banco.Valor("select código from empresas where nome='Residencial Beta'"))
+        Assert.Equal(2L, Banco.Valor("select código from empresas where nome='Residencial Beta'"))
         Banco.Unidade("2", "1", "101", "Ana Souza")
         Ui.Run(Sub()
                    Dim f = Telas.Condominios
@@ -35,5 +35,34 @@ Public Class CondominiosTest
         Assert.Equal("Guarujá", Banco.Valor("select cidade from empresas where código='2'"))
         Assert.Equal(1L, Banco.Valor("select count(*) from empresas where nome='Residencial Beta'"))
         Assert.Equal("Ana Souza", Banco.Valor("select nome from tbcliente where idcliente='1'", "beta.mdb"))
+    End Sub
+
+    <Fact>
+    Public Sub NewCondominiumsPastNineGetTheNextCodes()
+        Banco.Novo()
+        Banco.Condominio("8", "Oito")
+        Banco.Condominio("9", "Nove")
+        Dim nomes = {"Dez", "Onze", "Doze"}
+        Ui.Run(Sub()
+                   Dim f = Telas.Condominios
+                   f.Show()
+                   f.ComboTipo.SelectedIndex = 0
+                   For Each nome In nomes
+                       f.TxtNome.Text = nome
+                       f.TxtEndereco.Text = "Rua " & nome
+                       f.Button2.PerformClick()
+                   Next
+                   Assert.Equal({"Registro Atualizado.", "Registro Atualizado.", "Registro Atualizado."}, Mensagens)
+                   f.Close()
+               End Sub)
+        Ui.Run(Sub()
+                   Dim f = Telas.Condominios
+                   f.Show()
+                   For i = 0 To 2
+                       f.ComboCondominios.SelectedItem = nomes(i)
+                       Assert.Equal({CStr(10 + i), "Rua " & nomes(i)}, {f.TxtCódigo.Text, f.TxtEndereco.Text})
+                   Next
+                   f.Close()
+               End Sub)
     End Sub
 End Class
