@@ -76,6 +76,7 @@ Public Class Calcular
         Label14.Text = ""
         Ano = Year(DataPagto.Value)
         mês = Format(Month(DataPagto.Value), "00")
+        IndiceAtual = 0
         ' Walks back one month at a time from the payment month until a row with an index above
         ' zero is found. For example, month 01 with no usable index steps to month 12 of the year
         ' before.

@@ -18,4 +18,19 @@ Public Class CalcularTest
                End Sub)
         Assert.Equal("novo@exemplo.test", Banco.Valor("select email from unidades where unidade='0101'"))
     End Sub
+
+    <Fact>
+    Public Sub PaymentMonthWithoutIndexTakesTheLatestEarlierIndexWhateverWasTriedBefore()
+        Ui.Run(Sub()
+                   Banco.SlipAberto("ana@exemplo.test", "2026-08-10 00:00:00", 500)
+                   Banco.Exec("insert into índices (ano,mês,índice) values ('2026','08',100),('2026','10',104),('2026','11',105)")
+                   Dim c = Ui.AbrirCalcular()
+                   c.DataPagto.Value = New Date(2026, 10, 20)
+                   Assert.Equal("20,00", c.Correção.Text)
+                   c.DataPagto.Value = New Date(2026, 12, 15)
+                   Assert.Equal({"25,00", "105"}, {c.Correção.Text, c.Label12.Text})
+                   c.Close()
+                   Telas.Financeiro.Close()
+               End Sub)
+    End Sub
 End Class
