@@ -352,6 +352,9 @@ Public Class FrmSite
                 MyQuery.CommandText = MySql
                 MyQuery.ExecuteNonQuery()
                 contador = contador + Incremento
+                If contador > 100 Then
+                    contador = 100
+                End If
                 ProgressBar1.Value = contador
                 ProgressBar1.Refresh()
             End While
@@ -513,6 +516,9 @@ Public Class FrmSite
 
                     MySql = MySql & ")"
                     contador = contador + Incremento
+                    If contador > 100 Then
+                        contador = 100
+                    End If
                     ProgressBar1.Value = contador
                     ProgressBar1.Refresh()
                 Else
@@ -605,6 +611,9 @@ Public Class FrmSite
                 MyQuery.CommandText = MySql
                 MyQuery.ExecuteNonQuery()
                 contador = contador + Incremento
+                If contador > 100 Then
+                    contador = 100
+                End If
                 ProgressBar1.Value = contador
                 ProgressBar1.Refresh()
             End While
@@ -849,6 +858,9 @@ Public Class FrmSite
                 MyQuery.ExecuteNonQuery()
 
                 contador = contador + Incremento
+                If contador > 100 Then
+                    contador = 100
+                End If
                 ProgressBar1.Value = contador
                 ProgressBar1.Refresh()
                 System.Threading.Thread.Sleep(2000)
@@ -972,6 +984,9 @@ Public Class FrmSite
                     End If
                     MySql = MySql & ")"
                     contador = contador + Incremento
+                    If contador > 100 Then
+                        contador = 100
+                    End If
                     ProgressBar1.Value = contador
                     ProgressBar1.Refresh()
                 Else
@@ -990,6 +1005,9 @@ Public Class FrmSite
                     MySql = MySql & " and unidade ='" & TextoSql(MyDR2("unidade")) & "'"
                     MySql = MySql & " and numdoc ='" & TextoSql(MyDR2("numdoc")) & "'"
                     contador = contador + Incremento
+                    If contador > 100 Then
+                        contador = 100
+                    End If
                     ProgressBar1.Value = contador
                     ProgressBar1.Refresh()
                 End If
@@ -1129,6 +1147,9 @@ Public Class FrmSite
                         End Try
                         valor = MyDR2("valor")
                         contador = contador + Incremento
+                        If contador > 100 Then
+                            contador = 100
+                        End If
                         ProgressBar1.Value = contador
                         ProgressBar1.Refresh()
                     End If
@@ -1143,6 +1164,9 @@ Public Class FrmSite
                     End If
                     MySql = MySql & " where CodMorador ='" & TextoSql(CódigoMorador) & "'"
                     contador = contador + Incremento
+                    If contador > 100 Then
+                        contador = 100
+                    End If
                     ProgressBar1.Value = contador
                     ProgressBar1.Refresh()
                     Try
@@ -1252,6 +1276,9 @@ Public Class FrmSite
                     End If
                     MySql = MySql & ")"
                     contador = contador + Incremento
+                    If contador > 100 Then
+                        contador = 100
+                    End If
                     ProgressBar1.Value = contador
                     ProgressBar1.Refresh()
                 Else
@@ -1270,6 +1297,9 @@ Public Class FrmSite
                     MySql = MySql & " and unidade ='" & TextoSql(MyDR2("unidade")) & "'"
                     MySql = MySql & " and numdoc ='" & TextoSql(MyDR2("numdoc")) & "'"
                     contador = contador + Incremento
+                    If contador > 100 Then
+                        contador = 100
+                    End If
                     ProgressBar1.Value = contador
                     ProgressBar1.Refresh()
                 End If
@@ -1282,7 +1312,7 @@ Public Class FrmSite
                     MsgBox("Erro Enviando Boleto: " & Err.Description)
                 End Try
 
-                Conexao.Close()
+                If ChkAcordosInc.Checked = True Then Conexao.Close()
             End While
 
         Catch ex As MySqlException

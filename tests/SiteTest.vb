@@ -62,12 +62,17 @@ Public Class SiteTest
     End Sub
 
     <Fact>
-    Public Sub IndicesReplacesTheSiteIndices()
+    Public Sub IndicesReplacesTheSiteIndicesUpToTheLastOf360()
         Escritorio()
         Site.Exec("insert into Indices (Ano, Mes, indice) values ('2020','01',1)")
-        Banco.Exec("insert into índices (ano,mês,índice) values ('2026','06',100),('2026','07',100.5)")
+        ' 360 months from January 1996: the progress bar's rounded step (0,28) would pass 100.
+        Banco.Exec("insert into índices (ano,mês,índice) with recursive n(i) as (select 0 union all select i+1 from n where i<359) " &
+                   "select 1996+i/12, substr('0'||(i%12+1),-2), 100+i/2.0 from n")
         Enviar(Sub(f) f.ChkIndices.Checked = True)
-        Assert.Equal({"2026|06|100.000000", "2026|07|100.500000"}, Site.Linhas("select Ano, Mes, concat(indice) from Indices order by Ano, Mes"))
+        Assert.Equal({"Operação Concluída"}, Mensagens)
+        Dim linhas = Site.Linhas("select Ano, Mes, concat(indice) from Indices order by Ano, Mes")
+        Assert.Equal(360, linhas.Count)
+        Assert.Equal({"1996|01|100.000000", "2025|12|279.500000"}, {linhas.First(), linhas.Last()})
     End Sub
 
     <Fact>
@@ -100,7 +105,8 @@ Public Class SiteTest
     <Fact>
     Public Sub AcordosInsertsInstalmentsOrUpdatesBoletos()
         Escritorio()
-        Banco.Exec("insert into inadimplentes (empresa,bloco,unidade,morador,parcela,valor,vencimento,numdoc) values ('1','1','101','Ana','1',120,'2027-02-10 00:00:00','AC1')")
+        Banco.Exec("insert into inadimplentes (empresa,bloco,unidade,morador,parcela,valor,vencimento,numdoc) values " &
+                   "('1','1','101','Ana','1',120,'2027-02-10 00:00:00','AC1'),('1','1','101','Ana','2',130,'2027-03-10 00:00:00','AC1'),('1','1','101','Ana','3',140,'2027-04-10 00:00:00','AC1')")
         Dim marcar = Sub(f As Global.Administradora.FrmSite)
                          f.ChkAcordos.Checked = True
                          f.TxtBlocoAc.Text = "1" : f.TxtAptoAC.Text = "101" : f.TxtDoctoAc.Text = "AC1"
@@ -109,10 +115,13 @@ Public Class SiteTest
                    marcar(f)
                    f.ChkAcordosInc.Checked = True
                End Sub)
-        Assert.Equal({"1101|AC1|120|2027/02/10|0"}, Site.Linhas("select CodMorador, NumDocumento, ValorBoleto, Vencimento, Pago from TbFatura"))
+        Assert.Equal({"1101|AC1|120|2027/02/10|0", "1101|AC1|130|2027/03/10|0", "1101|AC1|140|2027/04/10|0"},
+                     Site.Linhas("select CodMorador, NumDocumento, ValorBoleto, Vencimento, Pago from TbFatura order by Vencimento"))
         Site.Exec("insert into Boletos (empresa, bloco, unidade, numdoc, Morador) values ('1','1','101','AC1','?')")
         Enviar(marcar)
-        Assert.Equal({"Ana|120"}, Site.Linhas("select Morador, Valor from Boletos"))
+        ' Each instalment updates the row in turn, so the last one's value stays.
+        Assert.Equal({"Operação Concluída, Foram Enviados: 3 Registros."}, Mensagens)
+        Assert.Equal({"Ana|140"}, Site.Linhas("select Morador, Valor from Boletos"))
     End Sub
 
     <Fact>
