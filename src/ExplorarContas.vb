@@ -71,7 +71,7 @@ Public Class ExplorarContas
         cmd = New OleDb.OleDbCommand(MySql, Conexao)
         cmd.Parameters.AddWithValue("@descricao", Trim(documento))
         cmd.Parameters.AddWithValue("@contador", contador)
-        cmd.Parameters.AddWithValue("@empresa", CStr(ws_CodEMp))
+        cmd.Parameters.AddWithValue("@empresa", CStr(If(ws_opção = "Todas", DataGridView1.SelectedRows(0).Cells(8).Value, ws_CodEMp)))
         cmd.Connection.Open()
         cmd.ExecuteNonQuery()
         Conexao.Close()

@@ -40,4 +40,24 @@ Public Class ContasTest
                End Sub)
         Assert.Equal(0L, Banco.Valor("select count(*) from contaspagar"))
     End Sub
+
+    <Fact>
+    Public Sub ExcluirInTheAllCondominiumsListDeletesThatCondominiumsPayable()
+        Banco.Novo()
+        Banco.Condominio("1", "Alfa")
+        Banco.Condominio("2", "Beta")
+        Banco.Exec("insert into contaspagar (empresa,descrição,vencimento,valor) values ('1','Luz','2027-01-10 00:00:00',100),('1','Gás','2027-01-11 00:00:00',50)," &
+                   "('2','Água','2027-01-12 00:00:00',70),('2','Luz','2027-01-13 00:00:00',90)")
+        Ui.Run(Sub()
+                   Telas.Contas.Show()
+                   Telas.Contas.Button6.PerformClick()
+                   Dim lista = Telas.ExplorarContas
+                   lista.DataGridView1.ClearSelection() : lista.DataGridView1.Rows(3).Selected = True
+                   lista.Button3.PerformClick()
+                   Assert.Equal(3, lista.DataGridView1.Rows.Count - If(lista.DataGridView1.AllowUserToAddRows, 1, 0))
+                   lista.Close()
+                   Telas.Contas.Close()
+               End Sub)
+        Assert.Equal({"1|Luz", "1|Gás", "2|Água"}, Banco.Tabela("select empresa, descrição from contaspagar order by vencimento").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)))
+    End Sub
 End Class
