@@ -56,7 +56,7 @@ Public Class Lançamentos
             .RowsDefaultCellStyle.BackColor = Color.Bisque
             .AlternatingRowsDefaultCellStyle.BackColor = Color.Beige
 
-            ' Columns 0 to 2 are hidden by zero width. The click and delete handlers read column 4
+            ' Columns 0 to 2 are kept at minimal width. The click and delete handlers read column 4
             ' as the description and column 5 as the value, so the table's column order must keep
             ' those positions.
             .Columns(0).Width = .Columns(0).MinimumWidth
