@@ -204,7 +204,7 @@ Public Class Condominios
                 MyDR = cmd.ExecuteReader(CommandBehavior.CloseConnection)
                 If MyDR.Read Then
                     ' The new code is the current maximum plus one, for example 41 becomes 42.
-                    TxtCódigo.Text = MyDR("CodigoMax") + 1
+                    TxtCódigo.Text = Val("" & MyDR("CodigoMax")) + 1
                 Else
                     MsgBox("Erro: Código Inválido para Criação de Empresa.", MsgBoxStyle.Critical, "ALLETIX")
                     Exit Sub

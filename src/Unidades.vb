@@ -446,7 +446,7 @@ Public Class Unidades
                 If MyDR.Read Then
                     ' The next código is the company's highest plus one, so 41 becomes 42. It is
                     ' stored as text via CStr in the insert list.
-                    ws_código = Val(MyDR.Item("código")) + 1
+                    ws_código = Val("" & MyDR.Item("código")) + 1
                 Else
                     MsgBox(" Erro no Campo Código.")
                 End If

@@ -65,4 +65,38 @@ Public Class CondominiosTest
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub FirstCondominiumsAndUnitsOnEmptyTablesGetOneAndTwo()
+        ' Nothing seeded: the program creates its database under the main form's name.
+        Banco.Novo()
+        Ui.Run(Sub()
+                   Dim f = Telas.Condominios
+                   f.Show()
+                   f.ComboTipo.SelectedIndex = 0
+                   For Each nome In {"Um", "Dois"}
+                       f.TxtNome.Text = nome
+                       f.Button2.PerformClick()
+                   Next
+                   Assert.Equal({"Registro Atualizado.", "Registro Atualizado."}, Mensagens)
+                   f.Close()
+               End Sub)
+        Assert.Equal(2L, Banco.Valor("select código from empresas where nome='Dois'", "Administradora.mdb"))
+        Ui.Run(Sub()
+                   Dim f = Telas.Unidades
+                   f.Show()
+                   f.ComboCondominios.SelectedItem = "Um"
+                   Assert.Equal({"Tabela de Moradores Nao Possui Registros."}, Mensagens)
+                   Mensagens.Clear()
+                   For Each numero In {"101", "102"}
+                       f.txtUnidade.Text = numero
+                       f.TxtMorador.Text = "Morador " & numero
+                       f.TxtCpf.Text = "529.982.247-25"
+                       f.Button1.PerformClick()
+                   Next
+                   Assert.Equal({"Registro Atualizado.", "Registro Atualizado."}, Mensagens)
+                   f.Close()
+               End Sub)
+        Assert.Equal("1,2", String.Join(",", Banco.Tabela("select código from unidades where empresa='1' order by unidade", "Administradora.mdb").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+    End Sub
 End Class
