@@ -174,7 +174,7 @@ Public Class FrmSite
 
         If ChkAcordos.Checked Then
             Conexao = New OleDb.OleDbConnection(ConnectionString)
-            If Trim(TxtBlocoAc.Text) = "" Or Trim(TxtAptoAC.Text) = Trim(Me.TxtDoctoAc.Text) Then
+            If Trim(TxtBlocoAc.Text) = "" Or Trim(TxtAptoAC.Text) = "" Or Trim(Me.TxtDoctoAc.Text) = "" Then
                 MsgBox("Favor Preencher os campos de Acordo.", MsgBoxStyle.Critical)
             End If
             MySql = " select *  from inadimplentes where empresa='" & ws_CodEMp & "' and bloco ='" & Replace(Trim(Me.TxtBlocoAc.Text), "'", "''") & "' and unidade ='" & Replace(Trim(Me.TxtAptoAC.Text), "'", "''") & "' and numdoc='" & Replace(Me.TxtDoctoAc.Text, "'", "''") & "'"
@@ -324,7 +324,7 @@ Public Class FrmSite
         ProgressBar1.Value = 10
         ProgressBar1.Refresh()
         MyConnection = New MySqlConnection
-        MyConnection.ConnectionString = "Server=" & Servidor & ";Database=" & NomeDoBanco & ";Uid=" & UsuarioSql & ";Pwd=" & senhaSQL
+        MyConnection.ConnectionString = "Server=" & Servidor & ";Port=" & Porta & ";Database=" & NomeDoBanco & ";Uid=" & UsuarioSql & ";Pwd=" & senhaSQL
 
         Try
             MyConnection.Open()
@@ -704,11 +704,7 @@ Public Class FrmSite
                             MySql = MySql & ",'0'"
                         End If
                     Else
-                        If MyDR2("emitirboleto") = True Then
-                            MySql = MySql & ",1"
-                        Else
-                            MySql = MySql & ",0"
-                        End If
+                        MySql = MySql & ",0"
                     End If
                     MySql = MySql & ",' '"
                     If Not IsDBNull(MyDR2("senha")) Then
@@ -1075,6 +1071,7 @@ Public Class FrmSite
                         CódigoMorador = MyDR("códigonosite")
                     Else
                         MsgBox("Atenção, Código Site Inválido: " & MyDR2("empresa") & " " & MyDR2("bloco") & " " & MyDR2("unidade"))
+                        CódigoMorador = 0
                     End If
                 Catch ex As Exception
                     MsgBox("Erro: " & Err.Description)
@@ -1163,6 +1160,7 @@ Public Class FrmSite
                         MySql = MySql & ",Pago='1' "
                     End If
                     MySql = MySql & " where CodMorador ='" & TextoSql(CódigoMorador) & "'"
+                    MySql = MySql & " and NumDocumento ='" & TextoSql(Mid(Trim(MyDR2("NumDoc")), 1, 9)) & "'"
                     contador = contador + Incremento
                     If contador > 100 Then
                         contador = 100
@@ -1241,6 +1239,7 @@ Public Class FrmSite
                             CódigoMorador = MyDR("códigonosite")
                         Else
                             MsgBox("Atenção, Código Site Inválido: " & MyDR2("empresa") & " " & MyDR2("bloco") & " " & MyDR2("unidade"))
+                            CódigoMorador = 0
                         End If
                     Catch ex As Exception
                         MsgBox("Erro: " & Err.Description)

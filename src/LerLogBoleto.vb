@@ -11,7 +11,8 @@ Public Class LerLogBoleto
 
             Dim tmp As String
 
-            tmp = logFile.ReadLine()
+            ' An empty file reads as an empty first line.
+            tmp = logFile.ReadLine() & ""
             If tmp.Contains("OK") Then
                 ws_ok = True
             End If
@@ -31,6 +32,7 @@ Public Class LerLogBoleto
                         ws_ok = True
                     End If
                     If tmp.Contains("ERRO") Then
+                        ws_ok = False
                         ws_erro = 1
 
                         Xmotivo = tmp

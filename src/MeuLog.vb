@@ -9,7 +9,8 @@ Public Class MeuLog
             logfile = File.CreateText(nomearquivo)
         Else
             ' With neither the file nor its folder present, the message goes to the default log
-            ' instead.
+            ' instead, whose folder is created when missing.
+            Directory.CreateDirectory(Path.GetDirectoryName(Defaultlogfile))
             logfile = File.AppendText(Defaultlogfile)
         End If
         logfile.WriteLine(msg)

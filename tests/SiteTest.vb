@@ -45,20 +45,25 @@ Public Class SiteTest
         Escritorio()
         Banco.Exec("insert into boletos (empresa,bloco,unidade,morador,vencto,numdoc,valor) values " &
                    "('1','1','101','Ana','2027-01-10 00:00:00','A1',100),('1','1','101','Ana','2027-01-10 00:00:00','A2',50)," &
-                   "('1','1','102','Bia','2027-01-10 00:00:00','B1',80),('1','1','102','Bia','2027-02-10 00:00:00','B2',80)")
+                   "('1','1','102','Bia','2027-01-10 00:00:00','B1',80),('1','1','102','Bia','2027-02-10 00:00:00','B2',80)," &
+                   "('1','1','103','Caio','2027-01-10 00:00:00','C1',60)")
         Enviar(Sub(f)
                    f.ChkBoletos.Checked = True
                    f.ChkBoletosInc.Checked = True
                    f.DataBoleto.Value = New Date(2027, 1, 10)
                End Sub)
-        Assert.Equal({"1101|150|2027/01/10|0", "1102|80|2027/01/10|0"},
+        ' Unit 103 has no site code: its slip is not put on the previous resident.
+        Assert.Contains("Atenção, Código Site Inválido: 1 1 103", Mensagens)
+        Assert.Equal({"0|60|2027/01/10|0", "1101|150|2027/01/10|0", "1102|80|2027/01/10|0"},
                      Site.Linhas("select CodMorador, ValorBoleto, Vencimento, Pago from TbFatura order by CodMorador"))
+        Site.Exec("insert into TbFatura (CodMorador, NumDocumento, ValorBoleto, Vencimento, Pago) values ('1102','B0','75','2026/12/10','0')")
         Banco.Exec("update boletos set datapagto='2027-01-09 00:00:00' where numdoc='B1'")
         Enviar(Sub(f)
                    f.ChkBoletos.Checked = True
                    f.DataBoleto.Value = New Date(2027, 1, 10)
                End Sub)
-        Assert.Equal("1", Site.Linhas("select Pago from TbFatura where CodMorador='1102'").Single())
+        ' Only the slip's own invoice is updated, not the resident's others.
+        Assert.Equal({"B0|75|0", "B1|80|1"}, Site.Linhas("select NumDocumento, ValorBoleto, Pago from TbFatura where CodMorador='1102' order by NumDocumento"))
     End Sub
 
     <Fact>
@@ -127,6 +132,7 @@ Public Class SiteTest
     <Fact>
     Public Sub WrongServerSettingShowsTheCodesMessage()
         Escritorio()
+        Banco.Exec("insert into índices (ano,mês,índice) values ('2026','11',1)")
         Dim ini = File.ReadAllText(Base() & "administradora.ini")
         Try
             File.WriteAllText(Base() & "administradora.ini", ini.Replace("porta=3306", "porta=1"))
@@ -135,6 +141,12 @@ Public Class SiteTest
                        f.Show()
                        f.ComboCondominios.SelectedItem = "Alfa"
                        f.ChkEmpresas.Checked = True
+                       f.BtnEnviar.PerformClick()
+                       Assert.Contains(Mensagens, Function(m) m.StartsWith("Erro de leitura no banco de dados : "))
+                       ' The índices upload uses the port too.
+                       f.ChkEmpresas.Checked = False
+                       f.ChkIndices.Checked = True
+                       Mensagens.Clear()
                        f.BtnEnviar.PerformClick()
                        Assert.Contains(Mensagens, Function(m) m.StartsWith("Erro de leitura no banco de dados : "))
                        f.Close()
