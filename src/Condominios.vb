@@ -81,6 +81,7 @@ Public Class Condominios
         txtInstr2.Text = MyDR("Instrução2")
         txtInstr3.Text = MyDR("Instrução3")
         txtInstr4.Text = MyDR("Instrução4")
+        txtInstr5.Text = MyDR("Instrução5")
         TxtUnidades.Text = Trim(MyDR("unidades"))
         ComboTipo.Text = Trim(MyDR("tipounidade"))
         ComboBanco.Text = Trim(MyDR("banco"))
@@ -156,6 +157,7 @@ Public Class Condominios
         txtInstr2.Text = ""
         txtInstr3.Text = ""
         txtInstr4.Text = ""
+        txtInstr5.Text = ""
         TxtUnidades.Text = ""
         ComboBanco.Text = ""
         ComboTipo.Text = ""
@@ -188,9 +190,10 @@ Public Class Condominios
             MyDR = cmd.ExecuteReader(CommandBehavior.CloseConnection)
 
             ' The name, not the code, decides whether to insert or update. The update is then
-            ' keyed by the código shown in TxtCódigo.
+            ' keyed by the código of the record with that name.
             If MyDR.Read Then
                 ws_opção = "Alterar"
+                TxtCódigo.Text = MyDR("código")
 
             Else
                 ' The reader was opened with CloseConnection, so the connection is closed and
@@ -519,6 +522,11 @@ Public Class Condominios
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        If Trim(ComboCondominios.Text) = "" Then
+            MsgBox("Favor Selecionar Condomínio.")
+            ComboCondominios.Focus()
+            Exit Sub
+        End If
         ' Only No cancels. Yes, or closing the box, goes ahead with the deletion.
         Dim result As Integer = MsgBox("Atenção! Os Registros de Clientes Serão Excluidos do Sistema Itaú, Confirma ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
         If result = MsgBoxResult.No Then
@@ -622,6 +630,7 @@ Public Class Condominios
             Exit Sub
         Finally
             If ConexaoItau.State = System.Data.ConnectionState.Open Then ConexaoItau.Close()
+            If Not MyDrUnidades Is Nothing Then MyDrUnidades.Close()
         End Try
         Cursor.Current = Cursors.Default
         ' The count is of unit rows read, not of successful inserts.

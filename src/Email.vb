@@ -90,7 +90,7 @@ Public Class Email
             ' archived.
             Return Nothing
         Finally
-
+            Mailmsg.Dispose()
         End Try
         If ws_erro = 0 Then
             If EmailLote = True Then

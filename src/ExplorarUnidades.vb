@@ -224,6 +224,7 @@ Public Class ExplorarUnidades
         EmailLote = True
         EmailTipo = "Morador"
         contador = 0
+        ws_erro = 0
         ListadeEmail.Clear()
 
         For Each Row As DataGridViewRow In DataGridView1.Rows
@@ -248,7 +249,8 @@ Public Class ExplorarUnidades
 
         EmailTipo = ""
 
-        MsgBox("Operação Concluída, foram enviados " & contador & " registros.", MsgBoxStyle.Information)
+        ' A failed send has already shown its error.
+        If ws_erro = 0 Then MsgBox("Operação Concluída, foram enviados " & contador & " registros.", MsgBoxStyle.Information)
 
         Me.Cursor = Cursors.Default
 
@@ -361,13 +363,17 @@ Public Class ExplorarUnidades
 
             If servidor_stmp = "" Then
                 MsgBox("Informe o nome do servidor SMTP no Estoque,ini.", MsgBoxStyle.Information, "Envia Email")
+                ws_erro = 1
                 Exit Function
             End If
             If Assunto = "" Then
                 MsgBox("Informe o assunto do email ...!!!", MsgBoxStyle.Information, "Envia Email")
+                ws_erro = 1
                 Exit Function
             End If
 
+            ' An invalid address or a missing attachment is reported as a failed send.
+            Try
             For i As Integer = 0 To My.Forms.ExplorarUnidades.ListadeEmail.Count - 1 Step 1
                 Destino = My.Forms.ExplorarUnidades.ListadeEmail.Item(i)
                 ws_EmailCópia = ""
@@ -390,7 +396,7 @@ Public Class ExplorarUnidades
                 Mailmsg.Bcc.Add(New System.Net.Mail.MailAddress(Destino))
 
                 If ws_EmailCópia.Trim <> "" Then
-                    Mailmsg.To.Add(New System.Net.Mail.MailAddress(ws_EmailCópia))
+                    Mailmsg.Bcc.Add(New System.Net.Mail.MailAddress(ws_EmailCópia))
                 End If
 
 
@@ -413,12 +419,12 @@ Public Class ExplorarUnidades
             End If
             Mailmsg.Body = Mensagem
 
-            ' After the loop this holds only the value taken from the last list entry.
+            ' After the loop this holds only the value taken from the last list entry, which the
+            ' loop has already added.
             If ws_EmailCópia Is Nothing Then ws_EmailCópia = ""
-            If ws_EmailCópia.Trim <> "" Then
+            If ws_EmailCópia.Trim <> "" And Not Mailmsg.Bcc.Contains(New System.Net.Mail.MailAddress(ws_EmailCópia)) Then
                 Mailmsg.Bcc.Add(ws_EmailCópia)
             End If
-            Try
                 Dim smtp As New Net.Mail.SmtpClient(servidor_stmp)
                 smtp.Credentials = New System.Net.NetworkCredential(Fu_le_Meuini("email-ALLETIX", "usuario", 100), Fu_le_Meuini("email-ALLETIX", "senha", 100))
                 ' Only the exact value "S" turns SSL on. An empty or any other value leaves it
@@ -438,6 +444,7 @@ Public Class ExplorarUnidades
                 MsgBox("Erro Durante Envio de Email. " & Err.Description, MsgBoxStyle.Critical)
                 ws_erro = 1
             Finally
+                Mailmsg.Dispose()
             End Try
         End Function
     End Class

@@ -52,12 +52,14 @@ Public Class GerarEnvelope
 
                 .ShowDialog()
             End With
-            ' ShowDialog blocks until the preview closes, then the document is rendered again for
-            ' the printer, raising BeginPrint a second time.
-            printDoc.Print()
+            ' The preview's own print button prints; closing the preview prints nothing more.
+            If printPreviewDialog.DialogResult = DialogResult.OK Then printDoc.Print()
 
         Catch ex As Exception
+            MsgBox("Erro Durante Impressão do Envelope. " & Err.Description, MsgBoxStyle.Critical)
         End Try
+        printPreviewDialog.Dispose()
+        printDoc.Dispose()
 
     End Sub
 

@@ -132,10 +132,10 @@ Public Class Unidades
                 Try
                     cmd.Connection.Open()
                     MyDR = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+                    ' The list holds only the residents of the condominium just picked.
+                    ComboMoradores.Items.Clear()
                     If MyDR.Read Then
                         Do
-                            ' Names are appended without clearing first, so the list also holds
-                            ' residents from any condominium picked earlier.
                             ComboMoradores.Items.Add(MyDR.Item("morador"))
 
                         Loop While MyDR.Read
@@ -449,10 +449,12 @@ Public Class Unidades
                     ws_código = Val("" & MyDR.Item("código")) + 1
                 Else
                     MsgBox(" Erro no Campo Código.")
+                    Exit Sub
                 End If
 
             Catch ex As Exception
                 MsgBox("Erro Durante Incremento do campo Código.", MsgBoxStyle.Critical, "ALLETIX")
+                Exit Sub
             Finally
                 If Conexao.State = ConnectionState.Open Then
                     Conexao.Close()
@@ -590,7 +592,7 @@ Public Class Unidades
 
             End If
         End Try
-        PrintDialog1.ShowDialog()
+        If PrintDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
 
         Dim CrystalReport1 As New Crystal.CrystalReport
 
@@ -641,6 +643,7 @@ Public Class Unidades
 
         cmd.Connection.Open()
         cmd.ExecuteNonQuery()
+        Conexao.Close()
     End Sub
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click

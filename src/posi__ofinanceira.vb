@@ -18,7 +18,7 @@ Public Class PosiçãoFinanceira
             ComboCondominios.Focus()
             Exit Sub
         End If
-        PrintDialog1.ShowDialog()
+        If PrintDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
         If pagos.Checked = True Then
 
             MySql = (" update parâmetros set tipo='Pagos'")
@@ -54,9 +54,10 @@ Public Class PosiçãoFinanceira
 
         End If
 
-        ' The UPDATE has no WHERE clause, so every row of parâmetros gets the chosen condominium
-        ' code, the reference date in short date format and the option in instrução1.
-        MySql = (" update parâmetros set empresa ='" & ws_CodEMp & "',vencimento='" & FormatDateTime(Vencimento.Value, 2) & "',instrução1='" & ws_opção & "'")
+        ' The UPDATE has no WHERE clause, so every row of parâmetros gets the type chosen above, the
+        ' chosen condominium code, the reference date in short date format and the option in
+        ' instrução1.
+        MySql = (MySql & ",empresa ='" & ws_CodEMp & "',vencimento='" & FormatDateTime(Vencimento.Value, 2) & "',instrução1='" & ws_opção & "'")
 
 
         Conexao = New OleDbConnection(ConnectionString)

@@ -99,4 +99,27 @@ Public Class CondominiosTest
                End Sub)
         Assert.Equal("1,2", String.Join(",", Banco.Tabela("select código from unidades where empresa='1' order by unidade", "Administradora.mdb").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
     End Sub
+
+    <Fact>
+    Public Sub ExportNeedsACondominiumAndGravarKeepsInstructionFiveOnTheNamedRecord()
+        Banco.Novo()
+        Banco.Condominio("1", "Alfa")
+        Banco.Condominio("2", "Beta")
+        Banco.Exec("update empresas set instrução5='Não receber após 30 dias'")
+        Ui.Run(Sub()
+                   Dim f = Telas.Condominios
+                   f.Show()
+                   f.Button5.PerformClick()
+                   Assert.Equal({"Favor Selecionar Condomínio."}, Mensagens)
+                   f.ComboCondominios.SelectedItem = "Alfa"
+                   Assert.Equal("Não receber após 30 dias", f.txtInstr5.Text)
+                   ' Beta is an existing name: Gravar updates Beta, not the Alfa loaded before.
+                   f.TxtNome.Text = "Beta"
+                   f.TxtCidade.Text = "Guarujá"
+                   f.Button2.PerformClick()
+                   f.Close()
+               End Sub)
+        Assert.Equal({"1|Alfa|Santos|Não receber após 30 dias", "2|Beta|Guarujá|Não receber após 30 dias"},
+                     Banco.Tabela("select código, nome, cidade, instrução5 from empresas order by código").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+    End Sub
 End Class

@@ -47,6 +47,7 @@ Public Class ExplorarUnidadesTest
     <Fact>
     Public Sub EmailsSelectedResidentsWithChosenAttachment()
         Condominio()
+        Banco.Exec("update unidades set email='bia@exemplo.test;bia2@exemplo.test' where unidade='102'")
         File.WriteAllText(Base() & "ata.pdf", "%PDF-1.4 ata")
         Using smtp As New Correio
             Ui.Run(Sub()
@@ -68,9 +69,36 @@ Public Class ExplorarUnidadesTest
                        Telas.Unidades.Close()
                    End Sub)
             Dim recebida = Assert.Single(smtp.Recebidas())
-            Assert.Contains("X-RcptTo: ana@exemplo.test, bia@exemplo.test", recebida)
+            ' A second address goes hidden too, and once.
+            Assert.Contains("X-RcptTo: ana@exemplo.test, bia@exemplo.test, bia2@exemplo.test" & vbLf, recebida)
+            Dim cabecalho = recebida.Substring(0, recebida.IndexOf(vbLf & vbLf)).Split(ChrW(10)).Where(Function(l) Not l.StartsWith("X-RcptTo"))
+            Assert.DoesNotContain(cabecalho, Function(l) l.Contains("bia2"))
             Assert.Contains("Subject: Assembleia", recebida)
             Assert.Contains("name=ata.pdf", recebida.Replace("""", ""))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub MissingAttachmentOrInvalidAddressIsReportedAsAFailedSend()
+        Condominio()
+        Dim enviar = Sub(ata As String)
+                         Ui.Run(Sub()
+                                    Dim f = Abrir()
+                                    f.ComboCondominios.SelectedItem = "Alfa"
+                                    f.txtAssunto.Text = "Assembleia" : f.TxtMensagem.Text = "Segue a ata."
+                                    f.CheckAta.Checked = True
+                                    f.txtAta.Text = ata
+                                    f.chkSelecionarTudo.Checked = True
+                                    f.Button4.PerformClick()
+                                    Assert.Equal(1, Mensagens.Count)
+                                    Assert.StartsWith("Erro Durante Envio de Email. ", Mensagens(0))
+                                    f.Close()
+                                    Telas.Unidades.Close()
+                                End Sub)
+                     End Sub
+        enviar(Base() & "sumiu.pdf")
+        File.WriteAllText(Base() & "ata.pdf", "%PDF-1.4 ata")
+        Banco.Exec("update unidades set email='ana(at)exemplo.test' where unidade='101'")
+        enviar(Base() & "ata.pdf")
     End Sub
 End Class

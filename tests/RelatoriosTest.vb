@@ -58,6 +58,9 @@ Public Class RelatoriosTest
                    f.TxtBloco.Text = "1" : f.txtUnidade.Text = "101"
                    f.Button2.PerformClick()
                    f.Relatórios.SelectedItem = "Envelope-ALLETIX"
+                   Ui.Respostas.Enqueue(DialogResult.Cancel)
+                   f.Button8.PerformClick()
+                   Assert.DoesNotContain(Mensagens, Function(m) m.StartsWith("Relatório "))
                    f.Button8.PerformClick()
                    Assert.Contains("Relatório " & Base() & "Envelope-ALLETIX.rpt -> Impressora", Mensagens)
                    f.Close()
@@ -78,6 +81,7 @@ Public Class RelatoriosTest
                    f.Button1.PerformClick()
                    Assert.Contains("Relatório " & Base() & "\carta de cobrança 1.rpt -> Janela", Mensagens)
                    Assert.Equal("1||||10/01/2027||dodia", Parametros())
+                   Assert.Equal("Todos", Banco.Valor("select tipo from parâmetros"))
                    f.planilha.Checked = True
                    f.bloco.Text = "1" : f.Unidade.Text = "101"
                    f.Button1.PerformClick()

@@ -36,4 +36,21 @@ Public Class UnidadesTest
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PickingAnotherCondominiumListsOnlyItsResidents()
+        Banco.Novo()
+        Banco.Condominio("1", "Alfa")
+        Banco.Condominio("2", "Beta")
+        Banco.Unidade("1", "1", "101", "Ana Souza")
+        Banco.Unidade("2", "1", "201", "Bruno Lima")
+        Ui.Run(Sub()
+                   Dim f = Telas.Unidades
+                   f.Show()
+                   f.ComboCondominios.SelectedItem = "Alfa"
+                   f.ComboCondominios.SelectedItem = "Beta"
+                   Assert.Equal({"Bruno Lima"}, f.ComboMoradores.Items.Cast(Of String))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class
