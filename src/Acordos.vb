@@ -375,6 +375,7 @@ Public Class Acordos
         cmd.Parameters.AddWithValue("?", txtParcelaini.Text)
         cmd.Connection.Open()
         cmd.ExecuteNonQuery()
+        Conexao.Close()
         MsgBox("Registro Atualizado.", MsgBoxStyle.Information, "ALLETIX")
         VerificarDataGridViewAcordos()
         Pagamento.Checked = False
@@ -401,6 +402,7 @@ Public Class Acordos
             cmd.Parameters.AddWithValue("?", txtParcelaini.Text)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
+            Conexao.Close()
             MsgBox("Registro Atualizado.", MsgBoxStyle.Information, "ALLETIX")
             VerificarDataGridViewAcordos()
         End If
@@ -495,6 +497,7 @@ Public Class Acordos
         cmd.Parameters.AddWithValue("?", txtParcelaini.Text)
         cmd.Connection.Open()
         cmd.ExecuteNonQuery()
+        Conexao.Close()
         MsgBox("Registro Baixado.", MsgBoxStyle.Information, "ALLETIX")
         VerificarDataGridViewAcordos()
         Pagamento.Checked = False

@@ -9,8 +9,9 @@ Public Class BaixarBoleto
                 ' parses it back under the same culture.
                 ValorTotal.Text = FormatNumber(ValorTotal.Text, 2)
                 ' The surcharge is paid minus slip amount. For example, paid 105,00 against a slip
-                ' of 100,00 gives 5,00. Underpayment gives a negative value.
-                Encargos.Text = FormatNumber(CDbl(ValorTotal.Text) - CDbl(Valor.Text), 2)
+                ' of 100,00 gives 5,00. Underpayment gives a negative value. Before a slip is
+                ' looked up there is no slip amount and no surcharge yet.
+                If Trim(Valor.Text) <> "" Then Encargos.Text = FormatNumber(CDbl(ValorTotal.Text) - CDbl(Valor.Text), 2)
                 ' TAB moves focus to the next tab index, which is Encargos.
                 SendKeys.Send("{TAB}")
             End If
@@ -28,7 +29,7 @@ Public Class BaixarBoleto
             ValorTotal.Focus()
             Exit Sub
         End If
-        If Trim(Encargos.Text) = "" Then
+        If Trim(Encargos.Text) = "" And Trim(Valor.Text) <> "" Then
             ' The surcharge is recomputed only when the field is empty, so a value the user typed
             ' or edited is kept.
             Encargos.Text = FormatNumber(CDbl(ValorTotal.Text) - CDbl(Valor.Text), 2)
@@ -51,7 +52,12 @@ Public Class BaixarBoleto
         ' string.
         cmd.Parameters.AddWithValue("?", "" & ws_CodEMp)
         cmd.Connection.Open()
-        cmd.ExecuteNonQuery()
+        ' A slip that no row matches is not paid, logged or cleared.
+        If cmd.ExecuteNonQuery() = 0 Then
+            Conexao.Close()
+            MsgBox("Documento Não Encontrado.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         Conexao.Close()
         ' The log records the SQL text with its ? placeholders, not the bound values.
         MeuLog.log(String.Format(CStr(Now())) & " - Boletos        - " & "Boleto baixado: " & "Bloco=" & Trim(Bloco.Text) & " Unidade=" & Trim(Unidade.Text) & " " & MySql, App_Path() & "LOGGML.dat")

@@ -159,16 +159,15 @@ Public Class BoletosIn
             Exit Sub
         End If
 
-        ' OrElse keeps the numeric comparison away from blank text.
-        If Trim(Valor.Text) = "" OrElse Valor.Text = 0 Then
+        ' OrElse keeps the numeric comparison away from blank or non-numeric text.
+        If Trim(Valor.Text) = "" OrElse Not IsNumeric(Valor.Text) OrElse Valor.Text = 0 Then
             MsgBox("Favor Informar Valor do Documento.")
             Valor.Focus()
             Exit Sub
         End If
 
-        ' Today has no time part, so this matches only when the picker's value is exactly midnight
-        ' of the current day.
-        If DataVcto.Value = Today Then
+        ' The picker's time of day is left out, so any time of the current day matches.
+        If DataVcto.Value.Date = Today Then
             MsgBox("Verificar vencimento.")
             DataVcto.Focus()
             Exit Sub
@@ -265,9 +264,15 @@ Public Class BoletosIn
         cmd.Parameters.AddWithValue("@valor", Valor.Text)
         cmd.Parameters.AddWithValue("@ocorrencias", Trim(Obs.Text))
         ' The Finally blocks above closed Conexao, so it is opened again for the insert.
-        cmd.Connection.Open()
-        cmd.ExecuteNonQuery()
-        Conexao.Close()
+        Try
+            cmd.Connection.Open()
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MsgBox("Erro Durante Gravação da Tabela: Boletos. " & Err.Description, MsgBoxStyle.Critical)
+            Exit Sub
+        Finally
+            Conexao.Close()
+        End Try
         Valor.Text = 0
         Obs.Text = ""
         ' In instalment mode the document number is kept and the instalment moves up by one. A

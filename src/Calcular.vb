@@ -102,7 +102,7 @@ Public Class Calcular
                 MsgBox("Erro Durante Leitura do índice de Correção." & Err.Description, MsgBoxStyle.Critical)
                 Exit Sub
             Finally
-
+                Conexao.Close()
             End Try
             If IndiceAtual > 0 Then
                 Exit Do
@@ -112,6 +112,11 @@ Public Class Calcular
             If mês = "00" Then
                 mês = "12"
                 Ano = Ano - 1
+            End If
+            ' The walk stops before the due date's year: with no index since then, the due month
+            ' has none either, and that is reported below.
+            If Ano < Year(DataVcto.Text) Then
+                Exit Do
             End If
 
         Loop
@@ -414,7 +419,7 @@ Public Class Calcular
         Catch ex As Exception
             MsgBox("Erro Durante Atualização do e-mail, no Cadastro da Unidade " & Err.Description, MsgBoxStyle.Critical, "ALLETIX")
         Finally
-
+            Conexao.Close()
         End Try
 
         EnvioEmail.ShowDialog()

@@ -793,7 +793,7 @@ Public Class FrmSite
                 Conexao.Open()
             End If
             While MyDR2.Read
-                GerarSenhasTodos()
+                NovaSenha = GerarSenhasTodos()
                 MySql = " UPDATE Unidades SET senha ='" & NovaSenha & "'"
                 MySql = MySql & " Where empresa='" & MyDR2("empresa") & "'"
                 MySql = MySql & " and  bloco='" & Trim(MyDR2("bloco")) & "'"

@@ -275,7 +275,7 @@ L0:
             _cod += _array(i)
         Next
 
-        Return Nothing
+        Return _cod
     End Function
 
     Private Sub Embaralhar(ByRef array As System.Array, ByVal vezes As Integer)
@@ -564,9 +564,8 @@ L0:
         boleto1.EspecieDocumento.Sigla = "DM"
 
         boleto1.NumeroDocumento = NumeroBoleto
-        ' The discount text is compared with a number, so a blank or non-numeric field fails the
-        ' conversion here rather than being treated as zero.
-        If Calcular.TxtDesconto.Text.Trim > 0 Then
+        ' A blank discount field is no discount.
+        If Calcular.TxtDesconto.Text.Trim <> "" AndAlso Calcular.TxtDesconto.Text.Trim > 0 Then
             boleto1.ValorDesconto = FormatNumber(Calcular.TxtDesconto.Text, 2)
             boleto1.DataDesconto = Calcular.DataPagto.Text
         End If
@@ -705,8 +704,8 @@ L0:
             MsgBox("Unidade Não Localizada.", vbCritical)
             Exit Sub
         End If
-        ' This number is fixed, so every call writes the same boletos\0000000019.pdf.
-        NumeroBoleto = "0000000019"
+        ' NumeroBoleto also names the PDF file, as in GerarBoleto.
+        NumeroBoleto = Mid(NumDoc, 1, 8)
         Banco = Empresa.CodBanco
         Agencia = Empresa.Agencia
         dcAgencia = Empresa.dcAgencia
@@ -743,7 +742,7 @@ L0:
         boleto1.EspecieDocumento.Sigla = "DM"
 
         boleto1.NumeroDocumento = NumeroBoleto
-        If Calcular.TxtDesconto.Text.Trim > 0 Then
+        If Calcular.TxtDesconto.Text.Trim <> "" AndAlso Calcular.TxtDesconto.Text.Trim > 0 Then
             boleto1.ValorDesconto = FormatNumber(Calcular.TxtDesconto.Text, 2)
             boleto1.DataDesconto = Calcular.DataPagto.Text
         End If
@@ -979,6 +978,7 @@ L0:
         ' Caminho do nosso arquivo de imagem
         Dim Novopath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Boleto.bmp")
         szTemp.Save(Novopath)
+        szTemp.Dispose()
         Return Novopath
     End Function
 

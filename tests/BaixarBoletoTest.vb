@@ -27,4 +27,24 @@ Public Class BaixarBoletoTest
         Assert.Equal({New Date(2027, 2, 15), 165D, 15D}, t.Rows(0).ItemArray)
         Assert.Contains("Boleto baixado: Bloco=1 Unidade=101", File.ReadAllText(Base() & "LOGGML.dat"))
     End Sub
+
+    <Fact>
+    Public Sub PaidAmountWithoutASlipPaysNothing()
+        Banco.Novo()
+        Banco.Condominio("1", "Alfa")
+        File.Delete(Base() & "LOGGML.dat")
+        Ui.Run(Sub()
+                   Dim f = Telas.BaixarBoleto
+                   f.Show()
+                   f.ComboCondominios.SelectedItem = "Alfa"
+                   f.ValorTotal.Text = "165"
+                   Ui.Enter(f.ValorTotal)
+                   Assert.Equal("", f.Encargos.Text)
+                   f.Button1.PerformClick()
+                   Assert.Equal({"Documento Não Encontrado."}, Mensagens)
+                   Assert.Equal("165,00", f.ValorTotal.Text)
+                   f.Close()
+               End Sub)
+        Assert.False(File.Exists(Base() & "LOGGML.dat"))
+    End Sub
 End Class

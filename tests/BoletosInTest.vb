@@ -13,6 +13,9 @@ Public Class BoletosInTest
                    Ui.Enter(f.Unidade)
                    Assert.Equal("Ana Souza", f.Nome.Text)
                    f.DataVcto.Value = New Date(2027, 1, 10)
+                   f.Valor.Text = "cento e cinquenta"
+                   f.Button1.PerformClick()
+                   Assert.Equal({"Favor Informar Valor do Documento."}, Mensagens)
                    f.Valor.Text = "150,00"
                    f.Button1.PerformClick()
                    f.Documento.Text = "11010127"

@@ -33,4 +33,17 @@ Public Class CalcularTest
                    Telas.Financeiro.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub NoIndexSinceTheDueYearIsReportedAndNoCorrection()
+        Ui.Run(Sub()
+                   Banco.SlipAberto("ana@exemplo.test", "2026-06-15 00:00:00", 500)
+                   Dim c = Ui.AbrirCalcular()
+                   c.DataPagto.Value = New Date(2026, 8, 14)
+                   Assert.Contains("Índice Nao Encontrado para Ano: 2026 Mês: 06", Mensagens)
+                   Assert.Equal("0", c.Correção.Text)
+                   c.Close()
+                   Telas.Financeiro.Close()
+               End Sub)
+    End Sub
 End Class

@@ -59,4 +59,20 @@ Public Class GerarBoletoTest
                End Sub)
         Assert.False(File.Exists(Base() & "boletos/12345678.pdf"))
     End Sub
+
+    <Fact>
+    Public Sub BlankDiscountIsNoDiscount()
+        Ui.Run(Sub()
+                   Banco.SlipAberto("ana@exemplo.test", "2027-01-10 00:00:00", 500)
+                   Banco.DadosBancarios("'341'")
+                   File.Delete(Base() & "boletos/12345678.pdf")
+                   Dim c = Ui.AbrirCalcular()
+                   c.TxtDesconto.Text = ""
+                   Ui.GerarBoleto(c)
+                   Assert.True(Mensagens.Count = 0, String.Join("|", Mensagens))
+                   c.Close()
+                   Telas.Financeiro.Close()
+               End Sub)
+        Assert.True(File.Exists(Base() & "boletos/12345678.pdf"))
+    End Sub
 End Class

@@ -155,4 +155,13 @@ Public Class SiteTest
             File.WriteAllText(Base() & "administradora.ini", ini)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub GerarSenhaGivesEachUnitANewPassword()
+        Escritorio()
+        Enviar(Sub(f) f.CheckGerarSenha.Checked = True)
+        Dim senhas = Banco.Tabela("select senha from unidades order by unidade").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToList()
+        Assert.Equal(2, senhas.Count)
+        Assert.All(senhas, Sub(s) Assert.Matches("^[a-z1-9]{8}$", s))
+    End Sub
 End Class
