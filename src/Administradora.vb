@@ -154,6 +154,7 @@ Public Class Administradora
             MsgBox("Erro Durante Atualização da Tabela: Boletos->(Histórico). " & Err.Description, MsgBoxStyle.Critical, "ALLETIX")
         Finally
             If Conexao.State = ConnectionState.Open Then Conexao.Close()
+            If Not ConexaoBoletos Is Nothing AndAlso ConexaoBoletos.State = ConnectionState.Open Then ConexaoBoletos.Close()
         End Try
     End Sub
 
@@ -189,6 +190,7 @@ Public Class Administradora
             MsgBox("Erro Durante Atualização da Tabela: Boletos->(Histórico). " & Err.Description, MsgBoxStyle.Critical, "ALLETIX")
         Finally
             If Conexao.State = ConnectionState.Open Then Conexao.Close()
+            If Not ConexaoBoletos Is Nothing AndAlso ConexaoBoletos.State = ConnectionState.Open Then ConexaoBoletos.Close()
         End Try
     End Sub
 
@@ -207,6 +209,7 @@ Public Class Administradora
         For i As Integer = 0 To 7
             proSenha += arrString(i)
         Next
+        MsgBox("Senha Gerada: " & proSenha, MsgBoxStyle.Information)
     End Function
     ''' <summary>
     ''' The 33-character set has 24 lowercase letters and the digits 1 to 9. The first 8 entries of

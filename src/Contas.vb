@@ -257,9 +257,15 @@ Public Class Contas
         For Each valor As String In valores
             cmd.Parameters.AddWithValue("?", valor)
         Next
-        cmd.Connection.Open()
-        cmd.ExecuteNonQuery()
-        Conexao.Close()
+        Try
+            cmd.Connection.Open()
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MsgBox("Erro Durante Gravação da Tabela: Contas a Pagar. " & Err.Description, MsgBoxStyle.Critical)
+            Exit Sub
+        Finally
+            Conexao.Close()
+        End Try
 
         MsgBox("Conta Registrada com Sucesso.")
         ' Return to insert mode before clearing, so the next save creates a new bill.

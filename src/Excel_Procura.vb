@@ -37,7 +37,7 @@ Public Class Excel_Procura
         If res = 1 Then
             ' Multiselect is off, so this loop runs at most once.
             For Each ArquivoAHora As String In ofd1.FileNames
-                Me.TxtDescrição.Text += ArquivoAHora & ControlChars.NewLine
+                Me.TxtDescrição.Text = ArquivoAHora
                 Try
 
                 Catch erroSs As System.Security.SecurityException
@@ -120,13 +120,14 @@ Public Class Excel_Procura
 
     End Sub
     ''' <summary>
-    ''' Walks the grid rows and adds each amount to one of the ws_ totals. Those totals are never
-    ''' zeroed in this method, so each run adds to whatever they already hold.
+    ''' Walks the grid rows and adds each amount to one of the ws_ totals, which start from zero
+    ''' on each run.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim i As Integer
         Dim td As Integer
         td = 0
+        ws_pagtos = 0 : ws_taxas = 0 : ws_cobrança = 0 : ws_depósitos = 0
         For i = 0 To DataGridView1.Rows.Count - 1
             td = i
             ' The grid's placeholder row for new entries holds no values, so the loop stops before
@@ -172,7 +173,7 @@ Public Class Excel_Procura
                 Or 0 <> InStr(ws_histórico, "PAGTO CONTAS") Or 0 <> InStr(ws_histórico, "PAGAMENTO CHEQUE") _
                 Or 0 <> InStr(ws_histórico, "ELETROPAULO") Or 0 <> InStr(ws_histórico, "INT PAG TIT") _
                 Or 0 <> InStr(ws_histórico, "CH COMPENSADO") Or 0 <> InStr(ws_histórico, "TELEFONICA") _
-                Or 0 <> InStr(ws_histórico, "SABESP") Or 0 <> InStr(ws_histórico, "COMGAS") _
+                Or (0 <> InStr(ws_histórico, "SABESP") And 0 = InStr(ws_histórico, "EST SABESP")) Or 0 <> InStr(ws_histórico, "COMGAS") _
                 Or 0 <> InStr(ws_histórico, "FGTS-GRF") Or 0 <> InStr(ws_histórico, "INT PMSP") Then
                 ws_pagtos = ws_pagtos + ws_valor
             ElseIf 0 <> InStr(ws_histórico, "TAR") Or 0 <> InStr(ws_histórico, "ENCARGOS") Then

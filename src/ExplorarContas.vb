@@ -22,6 +22,7 @@ Public Class ExplorarContas
     ''' amount, 3 supplier, 4 type, 5 category, 6 payment, 7 cheque, 8 company, 9 counter.
     ''' </summary>
     Private Sub DataGridView1_DoubleClick(sender As Object, e As EventArgs) Handles DataGridView1.DoubleClick
+        If DataGridView1.SelectedRows.Count = 0 Then Exit Sub
         If Trim(Contas.ComboCondominios.Text) = "" Then
             MsgBox("Atenção! Selecionar Nome do Condomínio.", MsgBoxStyle.Information)
             Exit Sub
@@ -153,6 +154,7 @@ Public Class ExplorarContas
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
 
         ' A row must be selected, since the description and counter are read from SelectedRows(0).
+        If DataGridView1.SelectedRows.Count = 0 Then Exit Sub
         Dim resposta As Integer = MsgBox("Confirma Exclusão do Documento: " & DataGridView1.SelectedRows(0).Cells(1).Value & "?", vbYesNo)
 
         If resposta = vbYes Then

@@ -71,7 +71,9 @@ Public Class FrmBalancete
             Case "1"
                 ConnectionStringEmpresas = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=z:\condominio01.mdb"
             Case "2"
+                ConnectionStringEmpresas = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=z:\condominio02.mdb"
             Case "3"
+                ConnectionStringEmpresas = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=z:\condominio03.mdb"
             Case "4"
                 ConnectionStringEmpresas = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=z:\condominio04.mdb"
             Case "5"
@@ -110,6 +112,7 @@ Public Class FrmBalancete
             If MyDR.HasRows = True Then
             Else
                 MsgBox("Registros Não Encontrados em Pagamentos, Para Este Período.", MsgBoxStyle.Information, "ALLETIX")
+                MyDR.Close()
                 Exit Sub
             End If
         Catch ex As Exception
@@ -155,7 +158,7 @@ Public Class FrmBalancete
 
             ' Documento and Descrição get the same text. It is the note when there is one,
             ' otherwise the title number.
-            If Trim(MyDR("obs")) <> "" Then
+            If Trim(MyDR("obs") & "") <> "" Then
                 Documento = Trim(MyDR("obs"))
             Else
                 Documento = Trim(MyDR("numerotitulo"))
@@ -163,7 +166,7 @@ Public Class FrmBalancete
             MySql = MySql & ",?"
 
             MySql = MySql & ",?"
-            If Trim(MyDR("obs")) <> "" Then
+            If Trim(MyDR("obs") & "") <> "" Then
                 Descricao = Trim(MyDR("obs"))
             Else
                 Descricao = Trim(MyDR("numerotitulo"))
@@ -190,6 +193,8 @@ Public Class FrmBalancete
                 MsgBox("Erro Inserindo dados no Balancete: " & Err.Description)
             End Try
         Loop
+        MyDR.Close()
+        Conexao.Close()
         MsgBox("Operação Concluída.")
         ' Reloads the grid through the Listar handler.
         Button4.PerformClick()

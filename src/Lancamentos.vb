@@ -120,21 +120,20 @@ Public Class Lançamentos
 
         Try
             cmd.Connection.Open()
-            ' The reader keeps this first connection open while the save runs, and CloseConnection
-            ' ties its closing to the reader's.
+            ' CloseConnection ties the first connection's closing to the reader's.
             MyDR = cmd.ExecuteReader(System.Data.CommandBehavior.CloseConnection)
 
             ' One row per company, block, unit, description and date: a match is overwritten,
             ' anything else is inserted.
             Dim existe As Boolean = MyDR.Read()
+            MyDR.Close()
             If existe Then
                 MySql = " update lançamentos set valor=? where empresa=? and bloco=? and unidade=? and lançamento= ? and data=?"
             Else
                 MySql = " insert into lançamentos(empresa,bloco,unidade,lançamento,valor,data) values (?,?,?,?,?,?)"
             End If
 
-            ' A second connection is opened because the first one is still held by the open
-            ' reader.
+            ' A second connection is opened for the write.
             Conexao = New OleDbConnection(ConnectionString)
             cmd = New OleDbCommand(MySql, Conexao)
             ' The update puts valor first in its SQL, so valor is added first here, unlike in the
@@ -223,14 +222,15 @@ Public Class Lançamentos
             If DataGridView1.SelectedRows.Count = 0 Then Exit Sub
             If MsgBox("Confirma Exclusão do Lançamento: " & DataGridView1.SelectedRows(0).Cells(4).Value & "?", vbYesNo) = vbYes Then
                 Conexao = New OleDbConnection(ConnectionString)
-                ' This matches company, description, block and unit but not date, so it removes
-                ' that description for this unit on every date.
-                MySql = " delete * from lançamentos where empresa=? and lançamento=? and bloco=? and unidade=?"
+                ' This matches company, description, block, unit and the row's date (column 3), so
+                ' it removes that day's entry only.
+                MySql = " delete * from lançamentos where empresa=? and lançamento=? and bloco=? and unidade=? and data=?"
                 cmd = New OleDbCommand(MySql, Conexao)
                 cmd.Parameters.AddWithValue("empresa", ws_CodEMp & "")
                 cmd.Parameters.AddWithValue("lancamento", Trim(DataGridView1.SelectedRows(0).Cells(4).Value))
                 cmd.Parameters.AddWithValue("bloco", Trim(ws_bloco))
                 cmd.Parameters.AddWithValue("unidade", Trim(ws_unidade))
+                cmd.Parameters.AddWithValue("data", DataGridView1.SelectedRows(0).Cells(3).Value)
                 cmd.Connection.Open()
 
                 cmd.ExecuteNonQuery()

@@ -76,4 +76,18 @@ Public Class BalanceteTest
                End Sub)
         Assert.Equal({"01|2|Janeiro|D|9|03/01", "01|2|Velho|D|6,5|10/03", "99|99|Saldo Anterior|C|700|31/03"}, Linhas())
     End Sub
+
+    <Fact>
+    Public Sub CondominiumTwoReadsItsOwnFileAndPaymentsWithoutNote()
+        Periodo()
+        Banco.Condominio("2", "Beta")
+        Banco.Exec("insert into pagamento (pagamento,ccusto,numerotitulo,obs,valor,cheque) values ('2027-03-07 00:00:00','2','T7',null,30,'')", "dados/condominio02.mdb")
+        Ui.Run(Sub()
+                   Abrir("Beta").Button1.PerformClick()
+                   Assert.Contains("Operação Concluída.", Mensagens)
+                   Telas.FrmBalancete.Close()
+               End Sub)
+        Assert.Equal("01|1|T7|D|30|07/03", Banco.Tabela("select grupo, seq, descrição, tipo, valor, data from balancetes where empresa='2'").Rows.Cast(Of DataRow).
+            Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) If(TypeOf v Is Date, CDate(v).ToString("dd/MM"), CStr(v))))).Single())
+    End Sub
 End Class

@@ -60,4 +60,21 @@ Public Class ContasTest
                End Sub)
         Assert.Equal({"1|Luz", "1|Gás", "2|Água"}, Banco.Tabela("select empresa, descrição from contaspagar order by vencimento").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)))
     End Sub
+
+    <Fact>
+    Public Sub ExcluirAndDoubleClickOnAnEmptyListDoNothing()
+        Banco.Novo()
+        Banco.Condominio("1", "Alfa")
+        Ui.Run(Sub()
+                   Telas.Contas.Show()
+                   Telas.Contas.ComboCondominios.SelectedItem = "Alfa"
+                   Telas.Contas.Button6.PerformClick()
+                   Dim lista = Telas.ExplorarContas
+                   lista.Button3.PerformClick()
+                   Ui.Disparar(lista.DataGridView1, "DoubleClick", EventArgs.Empty)
+                   Assert.Empty(Mensagens)
+                   lista.Close()
+                   Telas.Contas.Close()
+               End Sub)
+    End Sub
 End Class

@@ -41,6 +41,7 @@ Public Class ExcelTest
             New Object() {"03/03/2027", vazio, "SABESP", 120, vazio},
             New Object() {"04/03/2027", vazio, "TAR BANCARIA", 10, vazio},
             New Object() {"05/03/2027", vazio, "DEPOSITO", 50, vazio},
+            New Object() {"05/03/2027", vazio, "EST SABESP", 20, vazio},
             New Object() {"06/03/2027", vazio, "SALDO", vazio, 1420}})
         Dim linhas = 0
         Dim totais As String = ""
@@ -54,6 +55,8 @@ Public Class ExcelTest
                                             x.TxtDescrição.Text = arquivo & vbCrLf
                                             x.Button3.PerformClick()
                                             linhas = Ui.Linhas(x.DataGridView1).Count
+                                            ' Pressed twice: the totals are not added up again.
+                                            x.Button4.PerformClick()
                                             x.Button4.PerformClick()
                                             totais = String.Join("|", {x.LabelCobrança.Text, x.LabelDepósitos.Text, x.labelPagamentos.Text, x.LabelTaxas.Text, x.LabelSaldoAtualcalculado.Text})
                                             x.DataLançamento.Value = New Date(2027, 3, 31)
@@ -65,8 +68,9 @@ Public Class ExcelTest
                    b.Button8.PerformClick()
                    b.Close()
                End Sub)
-        Assert.Equal(6, linhas)
-        Assert.Equal("(+) Cobrança     R$ 500,00|(+) Depósitos    R$ 50,00|(-) Pagamentos     R$ 120,00|(-) Taxas          R$ 10,00|Saldo Calculado  R$ 1.420,00", totais)
+        Assert.Equal(7, linhas)
+        ' The SABESP reversal is a credit.
+        Assert.Equal("(+) Cobrança     R$ 500,00|(+) Depósitos    R$ 70,00|(-) Pagamentos     R$ 120,00|(-) Taxas          R$ 10,00|Saldo Calculado  R$ 1.440,00", totais)
         Dim t = Banco.Tabela("select descrição, valor, data from balancetes where grupo='99' and descrição in ('Saldo Anterior','Arrecadação Cotas Condominais','Taxas Bancárias') order by descrição")
         Assert.Equal({"Arrecadação Cotas Condominais|500|31/03/2027 00:00:00", "Saldo Anterior|1000|31/03/2027 00:00:00", "Taxas Bancárias|10|31/03/2027 00:00:00"},
                      t.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))

@@ -17,4 +17,15 @@ Public Class HistoricoTest
             Assert.Equal("JOSÉ DA SILVA S/A", Banco.Valor("select ocorrências from boletos where empresa='1'"))
         Next
     End Sub
+
+    <Fact>
+    Public Sub GerarSenhasShowsTheNewPassword()
+        Ui.Run(Sub()
+                   Dim menu = Telas.Administradora
+                   menu.Show()
+                   menu.GerarSenhasToolStripMenuItem.PerformClick()
+                   Assert.Matches("^Senha Gerada: [a-z1-9]{8}$", Assert.Single(Mensagens))
+                   menu.Hide()
+               End Sub)
+    End Sub
 End Class

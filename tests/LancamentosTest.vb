@@ -29,4 +29,22 @@ Public Class LancamentosTest
                End Sub)
         Assert.Equal(0L, Banco.Valor("select count(*) from lançamentos"))
     End Sub
+
+    <Fact>
+    Public Sub DeleteKeyRemovesThatDaysEntryOnly()
+        Banco.Novo()
+        Banco.Condominio("1", "Alfa")
+        Banco.Unidade("1", "1", "101", "Ana Souza")
+        Banco.Exec("insert into lançamentos (empresa,bloco,unidade,lançamento,valor,data) values ('1','1','101','FUNDO DE RESERVA',50,'2027-01-05 00:00:00'),('1','1','101','FUNDO DE RESERVA',40,'2027-02-05 00:00:00')")
+        Ui.Run(Sub()
+                   Dim f = Ui.AbrirLancamentos("1", "101")
+                   f.DataDia.Value = New Date(2027, 1, 5)
+                   f.DataGridView1.ClearSelection()
+                   f.DataGridView1.Rows(0).Selected = True
+                   Ui.Disparar(f.DataGridView1, "KeyDown", New KeyEventArgs(Keys.Delete))
+                   f.Close()
+                   Telas.Unidades.Close()
+               End Sub)
+        Assert.Equal(40D, Banco.Valor("select valor from lançamentos"))
+    End Sub
 End Class
