@@ -101,4 +101,20 @@ Public Class ExplorarUnidadesTest
         Banco.Exec("update unidades set email='ana(at)exemplo.test' where unidade='101'")
         enviar(Base() & "ata.pdf")
     End Sub
+
+    <Fact>
+    Public Sub EnvelopePreviewClosedPrintsNothing()
+        Condominio()
+        Ui.Run(Sub()
+                   Dim f = Abrir()
+                   f.ComboCondominios.SelectedItem = "Alfa"
+                   f.DataGridView1.ClearSelection()
+                   f.DataGridView1.Rows(0).Selected = True
+                   Ui.Respostas.Enqueue(DialogResult.Cancel)
+                   f.Button2.PerformClick()
+                   Assert.Equal({""}, Mensagens)
+                   f.Close()
+                   Telas.Unidades.Close()
+               End Sub)
+    End Sub
 End Class
