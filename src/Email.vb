@@ -38,6 +38,8 @@ Public Class Email
             Loop
         End If
 
+        ' An invalid address or a missing attachment is reported as a failed send.
+        Try
         Mailmsg.To.Add(New MailAddress(Destino))
         Mailmsg.From = New MailAddress(wsEmail)
         Mailmsg.IsBodyHtml = False
@@ -66,7 +68,6 @@ Public Class Email
             Mailmsg.Bcc.Add(ws_EmailCópia)
         End If
 
-        Try
             Dim SMTP As SmtpClient = New SmtpClient(wsNome)
 
             SMTP.Credentials = New System.Net.NetworkCredential(Fu_le_Meuini("email", "usuario", 100), Fu_le_Meuini("email", "senha", 100))

@@ -67,7 +67,7 @@ Public Class ExplorarUnidades
             MsgBox(Err.Description)
             MsgBox("Erro Durante Leitura da Tabela Empresas.", MsgBoxStyle.Critical)
         Finally
-
+            If Not MyDR Is Nothing Then MyDR.Close()
         End Try
 
     End Sub

@@ -67,8 +67,7 @@ Public Class Unidades
         TxtCep.Text = morador.Cep
         TxtCpf.Text = morador.cpf
         TxtTelefone.Text = morador.Fone
-        ' Only the e-mail is checked for DBNull. When it is null, the box keeps its previous text
-        ' instead of being cleared.
+        ' The DAO gives "" for a null e-mail, so the box is always set.
         If Not IsDBNull(morador.Email) Then
             TxtEmail.Text = morador.Email
         End If

@@ -25,6 +25,9 @@ Public Class EnvioEmailTest
                            Telas.Boletos.CheckBalancete.Checked = False
                            c.email.Text = "ana@exemplo.test"
                            Enviar(c)
+                           c.email.Text = "ana(at)exemplo.test"
+                           Enviar(c)
+                           Assert.Contains(Mensagens, Function(m) m.StartsWith("Erro Durante Envio de Email. "))
                            File.WriteAllText(Base() & "administradora.ini", New Regex("smtp=127.0.0.1").Replace(ini, "smtp=", 1))
                            Enviar(c)
                            Assert.Contains("Informe o nome do servidor SMTP no Estoque,ini.", Mensagens)
