@@ -1064,6 +1064,8 @@ Public Class FrmSite
                         " and unidade='0" & Trim(MyDR2("unidade")) & "'"
                 End If
                 cmd = New OleDb.OleDbCommand(Sql, Conexao)
+                ' A unit without a site code gets none, not the previous row's.
+                CódigoMorador = 0
                 Try
                     cmd.Connection.Open()
                     MyDR = cmd.ExecuteReader(CommandBehavior.CloseConnection)
@@ -1071,7 +1073,6 @@ Public Class FrmSite
                         CódigoMorador = MyDR("códigonosite")
                     Else
                         MsgBox("Atenção, Código Site Inválido: " & MyDR2("empresa") & " " & MyDR2("bloco") & " " & MyDR2("unidade"))
-                        CódigoMorador = 0
                     End If
                 Catch ex As Exception
                     MsgBox("Erro: " & Err.Description)
@@ -1232,6 +1233,7 @@ Public Class FrmSite
                             " and unidade='" & Trim(MyDR2("unidade")) & "'"
                     End If
                     cmd = New OleDb.OleDbCommand(MySql, Conexao)
+                    CódigoMorador = 0
                     Try
                         cmd.Connection.Open()
                         MyDR = cmd.ExecuteReader(CommandBehavior.CloseConnection)
@@ -1239,7 +1241,6 @@ Public Class FrmSite
                             CódigoMorador = MyDR("códigonosite")
                         Else
                             MsgBox("Atenção, Código Site Inválido: " & MyDR2("empresa") & " " & MyDR2("bloco") & " " & MyDR2("unidade"))
-                            CódigoMorador = 0
                         End If
                     Catch ex As Exception
                         MsgBox("Erro: " & Err.Description)
