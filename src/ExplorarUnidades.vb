@@ -422,7 +422,7 @@ Public Class ExplorarUnidades
             ' After the loop this holds only the value taken from the last list entry, which the
             ' loop has already added.
             If ws_EmailCópia Is Nothing Then ws_EmailCópia = ""
-            If ws_EmailCópia.Trim <> "" And Not Mailmsg.Bcc.Contains(New System.Net.Mail.MailAddress(ws_EmailCópia)) Then
+            If ws_EmailCópia.Trim <> "" AndAlso Not Mailmsg.Bcc.Contains(New System.Net.Mail.MailAddress(ws_EmailCópia)) Then
                 Mailmsg.Bcc.Add(ws_EmailCópia)
             End If
                 Dim smtp As New Net.Mail.SmtpClient(servidor_stmp)

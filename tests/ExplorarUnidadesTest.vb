@@ -65,10 +65,18 @@ Public Class ExplorarUnidadesTest
                        f.chkSelecionarTudo.Checked = True
                        f.Button4.PerformClick()
                        Assert.Contains("Operação Concluída, foram enviados 2 registros.", Mensagens)
+                       f.chkSelecionarTudo.Checked = False
+                       f.DataGridView1.ClearSelection()
+                       f.DataGridView1.Rows(0).Selected = True
+                       f.Button4.PerformClick()
+                       Assert.Contains("Operação Concluída, foram enviados 1 registros.", Mensagens)
                        f.Close()
                        Telas.Unidades.Close()
                    End Sub)
-            Dim recebida = Assert.Single(smtp.Recebidas())
+            Dim recebidas = smtp.Recebidas()
+            Assert.Equal(2, recebidas.Count)
+            Assert.Contains("X-RcptTo: ana@exemplo.test" & vbLf, recebidas(1))
+            Dim recebida = recebidas(0)
             ' A second address goes hidden too, and once.
             Assert.Contains("X-RcptTo: ana@exemplo.test, bia@exemplo.test, bia2@exemplo.test" & vbLf, recebida)
             Dim cabecalho = recebida.Substring(0, recebida.IndexOf(vbLf & vbLf)).Split(ChrW(10)).Where(Function(l) Not l.StartsWith("X-RcptTo"))
