@@ -146,7 +146,7 @@ Public Class Acordos
 
     End Sub
 
-    Private Sub DateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Vencto.ValueChanged
+    Private Sub Vencto_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Vencto.ValueChanged
 
     End Sub
 

@@ -19,7 +19,7 @@ Public Class BaixarBoleto
         End If
     End Sub
 
-    Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ValorTotal.TextChanged
+    Private Sub ValorTotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ValorTotal.TextChanged
 
     End Sub
 

@@ -517,7 +517,7 @@ Public Class Condominios
 
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBanco.SelectedIndexChanged
+    Private Sub ComboBanco_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBanco.SelectedIndexChanged
 
     End Sub
 

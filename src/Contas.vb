@@ -47,7 +47,7 @@ Public Class Contas
 
     End Sub
 
-    Private Sub ComboBox3_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboCategoria.SelectedIndexChanged
+    Private Sub ComboCategoria_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboCategoria.SelectedIndexChanged
 
     End Sub
 

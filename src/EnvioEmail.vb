@@ -1,6 +1,6 @@
 Public Class EnvioEmail
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSair.Click
+    Private Sub btSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSair.Click
         Me.Close()
     End Sub
 

@@ -175,7 +175,7 @@ Public Class ExplorarUnidades
     End Sub
 
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSelecionarTudo.CheckedChanged
+    Private Sub chkSelecionarTudo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSelecionarTudo.CheckedChanged
 
         ' Only selected rows receive e-mail, so this check box decides the recipients.
         If chkSelecionarTudo.Checked = True Then

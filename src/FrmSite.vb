@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 Imports System.Security.Cryptography
 Imports System.Text
 Public Class FrmSite
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEnviar.Click
+    Private Sub BtnEnviar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEnviar.Click
 
         Servidor = Trim(Fu_le_Meuini("conexao", "servidor", 100))
         NomeDoBanco = Trim(Fu_le_Meuini("conexao", "NomeDoBanco", 100))
@@ -1329,7 +1329,7 @@ Public Class FrmSite
 
     End Sub
 
-    Private Sub Site_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmSite_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Conexao = New OleDb.OleDbConnection(ConnectionString)
         MySql = "select * from empresas"
         cmd = New OleDb.OleDbCommand(MySql, Conexao)

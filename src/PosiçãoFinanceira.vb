@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 Public Class PosiçãoFinanceira
 
 
-    Private Sub RadioButton8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Emaberto.CheckedChanged
+    Private Sub Emaberto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Emaberto.CheckedChanged
 
     End Sub
 
