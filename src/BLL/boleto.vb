@@ -1,10 +1,10 @@
 Namespace BLL
 Public Class boleto
 
-    Private DAOUnidade As Global.Administradora.DAO.boleto
+    Private DAOBoleto As Global.Administradora.DAO.boleto
 
     Public Sub New()
-        DAOUnidade = New Global.Administradora.DAO.boleto
+        DAOBoleto = New Global.Administradora.DAO.boleto
     End Sub
 
     ''' <summary>
@@ -13,13 +13,13 @@ Public Class boleto
     ''' </summary>
     Public Function ConsultarPorNome(ByVal Nome As String, ByVal Empresa As String)
 
-        Return DAOUnidade.ConsultarPorNome(Nome, Empresa)
+        Return DAOBoleto.ConsultarPorNome(Nome, Empresa)
 
     End Function
 
     Public Function ConsultarPorUnidade(ByVal bloco As String, ByVal unidade As String, ByVal Numdoc As String, ByVal Empresa As String)
 
-        Return DAOUnidade.ConsultarPorUnidade(bloco, unidade, Numdoc, Empresa)
+        Return DAOBoleto.ConsultarPorUnidade(bloco, unidade, Numdoc, Empresa)
 
     End Function
 End Class

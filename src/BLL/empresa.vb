@@ -1,10 +1,10 @@
 Namespace BLL
 Public Class empresa
 
-    Private DAOUnidade As Global.Administradora.DAO.empresa
+    Private DAOEmpresa As Global.Administradora.DAO.empresa
 
     Public Sub New()
-        DAOUnidade = New Global.Administradora.DAO.empresa
+        DAOEmpresa = New Global.Administradora.DAO.empresa
     End Sub
 
     ''' <summary>
@@ -13,13 +13,13 @@ Public Class empresa
     ''' </summary>
     Public Function ConsultarEmpresaPorNome(ByVal Nome As String)
 
-        Return DAOUnidade.ConsultarPorNome(Nome)
+        Return DAOEmpresa.ConsultarPorNome(Nome)
 
     End Function
 
     Public Function ConsultarPorCódigo(ByVal código As String)
 
-        Return DAOUnidade.ConsultarPorCódigo(código)
+        Return DAOEmpresa.ConsultarPorCódigo(código)
 
     End Function
 
