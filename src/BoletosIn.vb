@@ -198,7 +198,7 @@ Public Class BoletosIn
             cmd.Connection.Open()
             MyDR = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             If MyDR.Read Then
-                MsgBox("Atenção! Já existem Lançamentos Com Este Vencimento e Número de Documento. ", 16)
+                MsgBox("Atenção! Já existem Lançamentos Com Este Vencimento e Número de Documento. ", MsgBoxStyle.Critical)
                 Exit Sub
             Else
 
@@ -206,7 +206,7 @@ Public Class BoletosIn
 
         Catch ex As Exception
             MsgBox(Err.Description)
-            MsgBox("Erro Durante Leitura da Tabela Boletos. " & Err.Description, 16)
+            MsgBox("Erro Durante Leitura da Tabela Boletos. " & Err.Description, MsgBoxStyle.Critical)
             Exit Sub
         Finally
             If Conexao.State = ConnectionState.Open Then
@@ -225,7 +225,7 @@ Public Class BoletosIn
             cmd.Connection.Open()
             MyDR = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             If MyDR.Read Then
-                MsgBox("Atenção! Já existem Lançamentos Com Este Número de Documento. ", 16)
+                MsgBox("Atenção! Já existem Lançamentos Com Este Número de Documento. ", MsgBoxStyle.Critical)
                 Exit Sub
             Else
 
@@ -233,7 +233,7 @@ Public Class BoletosIn
 
         Catch ex As Exception
             MsgBox(Err.Description)
-            MsgBox("Erro Durante Leitura da Tabela Boletos. " & Err.Description, 16)
+            MsgBox("Erro Durante Leitura da Tabela Boletos. " & Err.Description, MsgBoxStyle.Critical)
             Exit Sub
         Finally
             If Conexao.State = ConnectionState.Open Then

@@ -11,9 +11,9 @@ Public Class EnvioEmail
     End Sub
 
     Private Sub btnEnvia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnvia.Click
-        ' Whitespace-only fields count as empty; 16 shows the critical icon.
+        ' Whitespace-only fields count as empty.
         If Trim(Me.txtDestino.Text) = "" Or Trim(Me.txtAssunto.Text) = "" Or Trim(Me.TxtMensagem.Text) = "" Then
-            MsgBox("Favor Preencher Todos os Campos.", 16)
+            MsgBox("Favor Preencher Todos os Campos.", MsgBoxStyle.Critical)
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor

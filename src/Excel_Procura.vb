@@ -33,8 +33,7 @@ Public Class Excel_Procura
         Me.ofd1.ShowReadOnly = True
 
         res = ofd1.ShowDialog()
-        ' 1 is the value of DialogResult.OK.
-        If res = 1 Then
+        If res = DialogResult.OK Then
             ' Multiselect is off, so this loop runs at most once.
             For Each ArquivoAHora As String In ofd1.FileNames
                 Me.TxtDescrição.Text = ArquivoAHora

@@ -57,9 +57,8 @@ Public Class ExplorarContas
     End Sub
 
     Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
-        Dim key = e.KeyCode
-        ' Key code 46 is Delete, which runs the same confirmed deletion as the Excluir button.
-        If key = "46" Then
+        ' Delete runs the same confirmed deletion as the Excluir button.
+        If e.KeyCode = Keys.Delete Then
             Button3.PerformClick()
         End If
     End Sub

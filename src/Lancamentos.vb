@@ -217,8 +217,8 @@ Public Class Lançamentos
     End Sub
 
     Private Sub DataGridView1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
-        ' 46 is the Delete key code, matching the "Excluir=DEL" label.
-        If e.KeyCode = "46" Then
+        ' The Delete key, as the "Excluir=DEL" label says.
+        If e.KeyCode = Keys.Delete Then
             If DataGridView1.SelectedRows.Count = 0 Then Exit Sub
             If MsgBox("Confirma Exclusão do Lançamento: " & DataGridView1.SelectedRows(0).Cells(4).Value & "?", vbYesNo) = vbYes Then
                 Conexao = New OleDbConnection(ConnectionString)
