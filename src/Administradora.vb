@@ -252,9 +252,9 @@ Public Class Administradora
         Return CInt(BitConverter.ToUInt32(bytes, 0) Mod CUInt(limite))
     End Function
     Private Sub swap(ByRef arg1 As Object, ByRef arg2 As Object)
-        Dim object1 As String = CType(arg1, String)
+        Dim temp As String = arg1
         arg1 = arg2
-        arg2 = object1
+        arg2 = temp
     End Sub
 
     Private Sub RetornoDeRemessaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RetornoDeRemessaToolStripMenuItem.Click

@@ -63,7 +63,7 @@ Public Class BoletosIn
     End Sub
 
     Private Sub Bloco_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Bloco.KeyPress
-        If e.KeyChar = Convert.ToChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             ' Enter moves to the next control in tab order.
             SendKeys.Send("{TAB}")
         End If
@@ -78,7 +78,7 @@ Public Class BoletosIn
     End Sub
 
     Private Sub Unidade_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Unidade.KeyPress
-        If e.KeyChar = Convert.ToChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Dim bllUni As New BLL.Unidades
             Dim mUnid As New Model.Unidades
             Try
@@ -109,7 +109,7 @@ Public Class BoletosIn
     End Sub
 
     Private Sub Documento_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Documento.KeyPress
-        If e.KeyChar = Convert.ToChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             parcela.Text = ""
             parcela.Focus()
         End If
@@ -120,7 +120,7 @@ Public Class BoletosIn
     End Sub
 
     Private Sub Valor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Valor.KeyPress
-        If e.KeyChar = Convert.ToChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             If Trim(Valor.Text) = "" Then
                 Valor.Text = 0
             End If
@@ -141,7 +141,7 @@ Public Class BoletosIn
     End Sub
 
     Private Sub DataVcto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DataVcto.KeyPress
-        If e.KeyChar = Convert.ToChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -305,7 +305,7 @@ Public Class BoletosIn
     End Sub
 
     Private Sub Obs_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Convert.ToChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Button1.PerformClick()
         End If
     End Sub
@@ -315,7 +315,7 @@ Public Class BoletosIn
     End Sub
 
     Private Sub Nome_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Nome.KeyPress
-        If e.KeyChar = Convert.ToChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Documento.Focus()
         End If
     End Sub
@@ -331,7 +331,7 @@ Public Class BoletosIn
     End Sub
 
     Private Sub Obs_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Obs.KeyPress
-        If e.KeyChar = Convert.ToChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             ' Enter in the note submits the slip.
             Button1.PerformClick()
         End If
@@ -342,7 +342,7 @@ Public Class BoletosIn
     End Sub
 
     Private Sub parcela_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles parcela.KeyPress
-        If e.KeyChar = Convert.ToChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             DataVcto.Focus()
         End If
     End Sub

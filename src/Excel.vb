@@ -26,7 +26,6 @@ Public Class Excel
             Exit Sub
         End If
 
-        Dim qtd As Integer = 0
         ' With HDR=Yes the first sheet row is read as column names, so data starts on the second
         ' row.
         Dim TmpCnx As New OleDb.OleDbConnection("Provider=Microsoft.Jet.Oledb.4.0;data source='" & Trim(Me.arquivo.Text) & "';Extended Properties=" & Chr(34) & "Excel 8.0;HDR=Yes;" & Chr(34) & " ")
@@ -64,7 +63,6 @@ Public Class Excel
             ws_ValorLançto = FormatNumber(Trim(DataGridView1.Rows(num).Cells(9).Value.ToString), 2)
             tot = tot + ws_ValorLançto
 
-            Conexao = New OleDb.OleDbConnection(ConnectionString)
             ' OleDb ignores parameter names and binds by position, so the AddWithValue calls below
             ' must stay in the same order as the placeholders.
             MySql = " insert into lançamentos(empresa,bloco,unidade,lançamento,valor,data) values (?,?,?,?,?,?)"

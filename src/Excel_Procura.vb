@@ -124,45 +124,42 @@ Public Class Excel_Procura
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim i As Integer
-        Dim td As Integer
-        td = 0
         ws_pagtos = 0 : ws_taxas = 0 : ws_cobrança = 0 : ws_depósitos = 0
         For i = 0 To DataGridView1.Rows.Count - 1
-            td = i
             ' The grid's placeholder row for new entries holds no values, so the loop stops before
             ' reading it.
-            If DataGridView1.Rows.Item(td).IsNewRow Then
+            If DataGridView1.Rows.Item(i).IsNewRow Then
                 Exit For
             End If
             ' A first cell of exactly "fim" marks the end of the statement.
-            If DataGridView1.Rows.Item(td).Cells(0).Value.ToString = "fim" Then
+            If DataGridView1.Rows.Item(i).Cells(0).Value.ToString = "fim" Then
                 Exit For
             End If
             ' In VB a string compared with Nothing is equal when it is empty, so an empty first
             ' cell (DBNull gives "") ends the loop. The Trim test below also catches cells holding
             ' only spaces.
-            If DataGridView1.Rows.Item(td).Cells(0).Value.ToString = Nothing Then
+            If DataGridView1.Rows.Item(i).Cells(0).Value.ToString = Nothing Then
                 Exit For
             End If
 
-            If Trim(DataGridView1.Rows.Item(td).Cells(0).Value.ToString) = "" Then
+            If Trim(DataGridView1.Rows.Item(i).Cells(0).Value.ToString) = "" Then
                 Exit For
             End If
 
-            ws_data = Trim(DataGridView1.Rows.Item(td).Cells(0).Value.ToString) & " "
-            ws_data = DataGridView1.Rows.Item(td).Cells(0).Value.ToString
-            ws_histórico = DataGridView1.Rows.Item(td).Cells(2).Value.ToString
+            ws_data = Trim(DataGridView1.Rows.Item(i).Cells(0).Value.ToString) & " "
+            ws_data = DataGridView1.Rows.Item(i).Cells(0).Value.ToString
+            ws_histórico = DataGridView1.Rows.Item(i).Cells(2).Value.ToString
             ' "SALDO ANTERIOR" must be tested before "SALDO", which it contains. Balance rows take
             ' column E; other rows take the amount from column D. A balance row leaves ws_valor
             ' unchanged.
             If 0 <> InStr(ws_histórico, "SALDO ANTERIOR") Then
-                ws_SaldoAnterior = DataGridView1.Rows.Item(td).Cells(4).Value.ToString
+                ws_SaldoAnterior = DataGridView1.Rows.Item(i).Cells(4).Value.ToString
             ElseIf 0 <> InStr(ws_histórico, "SALDO") Or 0 <> InStr(ws_histórico, "S A L D O") Then
-                ws_SaldoAtual = DataGridView1.Rows.Item(td).Cells(4).Value.ToString
+                ws_SaldoAtual = DataGridView1.Rows.Item(i).Cells(4).Value.ToString
             ElseIf 0 <> InStr(ws_histórico, "SDO") Then
-                ws_SaldoAtual = DataGridView1.Rows.Item(td).Cells(4).Value.ToString
+                ws_SaldoAtual = DataGridView1.Rows.Item(i).Cells(4).Value.ToString
             Else
-                ws_valor = DataGridView1.Rows.Item(td).Cells(3).Value.ToString
+                ws_valor = DataGridView1.Rows.Item(i).Cells(3).Value.ToString
             End If
             ' The first matching group wins. A description that holds keywords of two groups is
             ' counted in the earlier group, so a new keyword has to be placed with that in mind.

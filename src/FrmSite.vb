@@ -216,7 +216,6 @@ Public Class FrmSite
     Sub enviarEmpresas()
         Dim MyConnection As New MySqlConnection
         Dim MyQuery As New MySqlCommand
-        Dim Myreader As MySqlDataReader
 
         ProgressBar1.Value = 10
         ProgressBar1.Refresh()
@@ -319,7 +318,6 @@ Public Class FrmSite
     Sub enviaríndices()
         Dim MyConnection As New MySqlConnection
         Dim MyQuery As New MySqlCommand
-        Dim Myreader As MySqlDataReader
 
         ProgressBar1.Value = 10
         ProgressBar1.Refresh()
@@ -369,7 +367,6 @@ Public Class FrmSite
 
         Dim MyConnection As New MySqlConnection
         Dim MyQuery As New MySqlCommand
-        Dim Myreader As MySqlDataReader
 
         MyConnection = New MySqlConnection
         MyConnection.ConnectionString = "server=" & Servidor & ";user id=" & UsuarioSql & ";port=" & Porta & ";password=" & senhaSQL & ";database=" & NomeDoBanco
@@ -627,7 +624,6 @@ Public Class FrmSite
     Sub enviarMoradoresParaTbMorador()
         Dim MyConnection As New MySqlConnection
         Dim MyQuery As New MySqlCommand
-        Dim Myreader As MySqlDataReader
 
         MyConnection = New MySqlConnection
         MyConnection.ConnectionString = "server=" & Servidor & ";user id=" & UsuarioSql & ";port=" & Porta & ";password=" & senhaSQL & ";database=" & NomeDoBanco
@@ -784,7 +780,6 @@ Public Class FrmSite
     End Sub
     Sub GerarSenhas()
         contador = 0
-        Dim cnt As String
         Try
             Incremento = Math.Round((100 / TotalLinhas), 2)
             contador = 0
@@ -799,7 +794,6 @@ Public Class FrmSite
                 MySql = MySql & " and  bloco='" & Trim(MyDR2("bloco")) & "'"
                 MySql = MySql & " and  unidade='" & Trim(MyDR2("unidade")) & "'"
                 cmd = New OleDb.OleDbCommand(MySql, Conexao)
-                cmd.CommandText = MySql
                 cmd.ExecuteNonQuery()
 
                 contador = contador + Incremento
@@ -820,7 +814,6 @@ Public Class FrmSite
     Sub EnviarSenhas()
         Dim MyConnection As New MySqlConnection
         Dim MyQuery As New MySqlCommand
-        Dim Myreader As MySqlDataReader
 
         MyConnection = New MySqlConnection
         MyConnection.ConnectionString = "server=" & Servidor & ";user id=" & UsuarioSql & ";port=" & Porta & ";password=" & senhaSQL & ";database=" & NomeDoBanco
@@ -871,10 +864,6 @@ Public Class FrmSite
 
     End Sub
     Sub EnviarSenhasMoradores()
-        Dim MyConnection As New MySqlConnection
-        Dim MyQuery As New MySqlCommand
-        Dim Myreader As MySqlDataReader
-        Dim senha As String
         Dim Mensagem As String
         Dim condomínio As String
 
@@ -918,7 +907,6 @@ Public Class FrmSite
     Sub enviarBoletos()
         Dim MyConnection As New MySqlConnection
         Dim MyQuery As New MySqlCommand
-        Dim Myreader As MySqlDataReader
 
         MyConnection = New MySqlConnection
         MyConnection.ConnectionString = "server=" & Servidor & ";user id=" & UsuarioSql & ";password=" & senhaSQL & ";database=" & NomeDoBanco
@@ -1028,7 +1016,6 @@ Public Class FrmSite
     Sub enviarBoletosTbFatura()
         Dim MyConnection As New MySqlConnection
         Dim MyQuery As New MySqlCommand
-        Dim MyReader As MySqlDataReader
 
         Dim cod As String = ""
         Dim Doc As String = ""
@@ -1208,7 +1195,6 @@ Public Class FrmSite
     Sub enviarAcordos()
         Dim MyConnection As New MySqlConnection
         Dim MyQuery As New MySqlCommand
-        Dim Myreader As MySqlDataReader
 
         MyConnection = New MySqlConnection
         MyConnection.ConnectionString = "server=" & Servidor & ";user id=" & UsuarioSql & ";password=" & senhaSQL & ";database=" & NomeDoBanco

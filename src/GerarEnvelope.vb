@@ -41,7 +41,6 @@ Public Class GerarEnvelope
         AddHandler printDoc.EndPrint, AddressOf Me.End_Print
 
         Dim printPreviewDialog As New PrintPreviewDialog
-        Dim printDocument1 As New Printing.PrintDocument()
 
         Try
             With printPreviewDialog

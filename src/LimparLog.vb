@@ -8,9 +8,6 @@ Public Class LimparLog
     ''' silently ignored.
     ''' </summary>
     Public Shared Sub log(ByVal NomeArquivo As String)
-        Dim logFile As IO.StreamWriter
-        Dim msg As String
-
         Try
             If IO.File.Exists(NomeArquivo) Then
                 IO.File.Delete(NomeArquivo)

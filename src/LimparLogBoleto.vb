@@ -9,7 +9,6 @@ Public Class LimparLogBoleto
     ''' </summary>
     Public Shared Sub log(ByVal NomeArquivo As String)
         Dim logFile As IO.StreamWriter
-        Dim msg As String
 
         Try
             If IO.File.Exists(NomeArquivo) Then

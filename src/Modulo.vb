@@ -554,8 +554,6 @@ L0:
         ' library accepts for a date and a value.
         Dim boleto1 As New BoletoNet.Boleto(Calcular.DataPagto.Text, Calcular.Total.Text, "109", NumeroBoleto, c, New BoletoNet.EspecieDocumento(CInt(Banco), 2))
 
-        '
-        boleto1.NumeroDocumento = Convert.ToString(NumeroBoleto)
 
         boleto1.Carteira = "109"
 
@@ -616,7 +614,7 @@ L0:
         bb.Boleto = boleto1
         ' The slip is rendered with bank code 341 whatever CodBanco holds. CodBanco still selects
         ' the EspecieDocumento above.
-        bb.CodigoBanco = CShort("341")
+        bb.CodigoBanco = 341
 
 
         bb.GeraImagemCodigoBarras(boleto1)
@@ -636,7 +634,6 @@ L0:
         Dim htmlboleto As New StringBuilder()
         htmlboleto.Append(bb.MontaHtml())
         '
-        Dim arquivo As String = htmlboleto.ToString()
         ' Fixed names in the temp folder (Boleto.html here, Boleto.bmp in GerarImagem) are
         ' overwritten on every call, so two slips must not be generated at the same time.
         Dim path As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Boleto.html")
@@ -655,14 +652,14 @@ L0:
         ' Gerando PDF
         Dim Novopath As String = System.IO.Path.Combine(App_Path() + "\boletos\", NumeroBoleto + ".pdf")
         '
-        Dim HtmlArquivo As String = GerarImagem(path)
+        Dim ArquivoImagem As String = GerarImagem(path)
         '
         Dim doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 50, 10, 10, 0)
         ' iTextSharp.LGPLv2.Core leaves the file open when the document closes, so it is closed here.
         Dim pdf As New FileStream(Novopath, FileMode.Create)
         iTextSharp.text.pdf.PdfWriter.GetInstance(doc, pdf)
         doc.Open()
-        Dim image As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(HtmlArquivo)
+        Dim image As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(ArquivoImagem)
         ' A4 is 595 × 842 points. With margins 50/10/10/0, the 494 × 785 image ends at 544 across
         ' (limit 585) and 785 down (limit 832), so it fits on one page.
         image.ScaleAbsolute(494, 785)
@@ -675,8 +672,6 @@ L0:
         If Visualizar = "S" Then
             System.Diagnostics.Process.Start(Novopath)
         End If
-
-        NumeroBoleto = NumeroBoleto
 
     End Sub
 
@@ -719,7 +714,7 @@ L0:
 
 
         Dim bb As New BoletoNet.BoletoBancario
-        bb.CodigoBanco = CShort("104")
+        bb.CodigoBanco = 104
         bb.MostrarComprovanteEntrega = False
         Dim c As New BoletoNet.Cedente(Empresa.cnpj, Empresa.Nome, Agencia, Conta)
         c.ContaBancaria.Agencia = Agencia
@@ -728,10 +723,8 @@ L0:
         c.ContaBancaria.DigitoConta = dcConta
         c.CPFCNPJ = Empresa.cnpj
         c.Nome = Empresa.Nome
-        Dim boleto1 As New BoletoNet.Boleto(Calcular.DataPagto.Text, Calcular.Total.Text, "109", NumeroBoleto, c, New BoletoNet.EspecieDocumento(CInt("104"), 2))
+        Dim boleto1 As New BoletoNet.Boleto(Calcular.DataPagto.Text, Calcular.Total.Text, "109", NumeroBoleto, c, New BoletoNet.EspecieDocumento(104, 2))
 
-        '
-        boleto1.NumeroDocumento = Convert.ToString(NumeroBoleto)
 
         ' The constructor received "109", and this later assignment is the carteira the slip
         ' keeps.
@@ -791,7 +784,7 @@ L0:
         boleto1.Instrucoes.Add(Instrucao5)
 
         bb.Boleto = boleto1
-        bb.CodigoBanco = CShort("104")
+        bb.CodigoBanco = 104
 
 
         bb.GeraImagemCodigoBarras(boleto1)
@@ -809,7 +802,6 @@ L0:
         Dim htmlboleto As New StringBuilder()
         htmlboleto.Append(bb.MontaHtml())
         '
-        Dim arquivo As String = htmlboleto.ToString()
         Dim path As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Boleto.html")
         Dim file As New FileStream(path, FileMode.Create)
 
@@ -826,14 +818,14 @@ L0:
         ' Gerando PDF
         Dim Novopath As String = System.IO.Path.Combine(App_Path() + "\boletos\", NumeroBoleto + ".pdf")
         '
-        Dim HtmlArquivo As String = GerarImagem(path)
+        Dim ArquivoImagem As String = GerarImagem(path)
         '
         Dim doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 50, 10, 10, 0)
         ' iTextSharp.LGPLv2.Core leaves the file open when the document closes, so it is closed here.
         Dim pdf As New FileStream(Novopath, FileMode.Create)
         iTextSharp.text.pdf.PdfWriter.GetInstance(doc, pdf)
         doc.Open()
-        Dim image As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(HtmlArquivo)
+        Dim image As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(ArquivoImagem)
         image.ScaleAbsolute(494, 785)
         doc.Add(image)
         doc.Close()
@@ -842,8 +834,6 @@ L0:
         If Visualizar = "S" Then
             System.Diagnostics.Process.Start(Novopath)
         End If
-
-        NumeroBoleto = NumeroBoleto
 
     End Sub
     ''' <summary>
