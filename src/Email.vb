@@ -40,33 +40,33 @@ Public Class Email
 
         ' An invalid address or a missing attachment is reported as a failed send.
         Try
-        Mailmsg.To.Add(New MailAddress(Destino))
-        Mailmsg.From = New MailAddress(wsEmail)
-        Mailmsg.IsBodyHtml = False
-        Mailmsg.Subject = Assunto
+            Mailmsg.To.Add(New MailAddress(Destino))
+            Mailmsg.From = New MailAddress(wsEmail)
+            Mailmsg.IsBodyHtml = False
+            Mailmsg.Subject = Assunto
 
-        If Anexo.Trim <> "" Then
-            'Anexar aqui
-            Mailmsg.Attachments.Add(New Attachment(Anexo))
-        End If
+            If Anexo.Trim <> "" Then
+                'Anexar aqui
+                Mailmsg.Attachments.Add(New Attachment(Anexo))
+            End If
 
-        ' These checkboxes on the Boletos form add fixed PDFs from the application folder. A
-        ' missing file makes the Attachment constructor throw before sending.
-        If Boletos.CheckBalancete.Checked Then
-            Mailmsg.Attachments.Add(New Attachment(App_Path() & "\balancete.pdf"))
-        End If
-        If Boletos.CheckAta.Checked Then
-            Mailmsg.Attachments.Add(New Attachment(App_Path() & "\ata.pdf"))
-        End If
-        If Boletos.CheckEdital.Checked Then
-            Mailmsg.Attachments.Add(New Attachment(App_Path() & "\Edital.pdf"))
-        End If
+            ' These checkboxes on the Boletos form add fixed PDFs from the application folder. A
+            ' missing file makes the Attachment constructor throw before sending.
+            If Boletos.CheckBalancete.Checked Then
+                Mailmsg.Attachments.Add(New Attachment(App_Path() & "\balancete.pdf"))
+            End If
+            If Boletos.CheckAta.Checked Then
+                Mailmsg.Attachments.Add(New Attachment(App_Path() & "\ata.pdf"))
+            End If
+            If Boletos.CheckEdital.Checked Then
+                Mailmsg.Attachments.Add(New Attachment(App_Path() & "\Edital.pdf"))
+            End If
 
-        Mailmsg.Body = Mensagem
-        If ws_EmailCópia Is Nothing Then ws_EmailCópia = ""
-        If ws_EmailCópia.Trim <> "" Then
-            Mailmsg.Bcc.Add(ws_EmailCópia)
-        End If
+            Mailmsg.Body = Mensagem
+            If ws_EmailCópia Is Nothing Then ws_EmailCópia = ""
+            If ws_EmailCópia.Trim <> "" Then
+                Mailmsg.Bcc.Add(ws_EmailCópia)
+            End If
 
             Dim SMTP As SmtpClient = New SmtpClient(wsNome)
 

@@ -374,57 +374,57 @@ Public Class ExplorarUnidades
 
             ' An invalid address or a missing attachment is reported as a failed send.
             Try
-            For i As Integer = 0 To My.Forms.ExplorarUnidades.ListadeEmail.Count - 1 Step 1
-                Destino = My.Forms.ExplorarUnidades.ListadeEmail.Item(i)
-                ws_EmailCópia = ""
-                If InStr(Destino, ";") Or InStr(Destino, "/") Then
-                    ws_tamanho = Len(Destino)
+                For i As Integer = 0 To My.Forms.ExplorarUnidades.ListadeEmail.Count - 1 Step 1
+                    Destino = My.Forms.ExplorarUnidades.ListadeEmail.Item(i)
+                    ws_EmailCópia = ""
+                    If InStr(Destino, ";") Or InStr(Destino, "/") Then
+                        ws_tamanho = Len(Destino)
 
-                    posicao = 1
+                        posicao = 1
 
-                    Do Until posicao > ws_tamanho
-                        If Mid(Destino, posicao, 1) = ";" Or Mid(Destino, posicao, 1) = "/" Then
-                            ws_EmailCópia = Mid(Destino, posicao + 1, 100)
-                            Destino = Mid(Destino, 1, posicao - 1)
-                            Exit Do
-                        End If
-                        posicao = posicao + 1
-                    Loop
+                        Do Until posicao > ws_tamanho
+                            If Mid(Destino, posicao, 1) = ";" Or Mid(Destino, posicao, 1) = "/" Then
+                                ws_EmailCópia = Mid(Destino, posicao + 1, 100)
+                                Destino = Mid(Destino, 1, posicao - 1)
+                                Exit Do
+                            End If
+                            posicao = posicao + 1
+                        Loop
+                    End If
+                    ' All residents go into a single message and a single Send, so the Bcc list keeps
+                    ' their addresses hidden from one another.
+                    Mailmsg.Bcc.Add(New System.Net.Mail.MailAddress(Destino))
+
+                    If ws_EmailCópia.Trim <> "" Then
+                        Mailmsg.Bcc.Add(New System.Net.Mail.MailAddress(ws_EmailCópia))
+                    End If
+
+
+                Next
+
+                Mailmsg.From = New System.Net.Mail.MailAddress(ws_email)
+                Mailmsg.IsBodyHtml = False
+                Mailmsg.Subject = Assunto
+                If My.Forms.ExplorarUnidades.CheckAta.Checked = True Then
+                    Mailmsg.Attachments.Add(New System.Net.Mail.Attachment(My.Forms.ExplorarUnidades.txtAta.Text.Trim))
                 End If
-                ' All residents go into a single message and a single Send, so the Bcc list keeps
-                ' their addresses hidden from one another.
-                Mailmsg.Bcc.Add(New System.Net.Mail.MailAddress(Destino))
-
-                If ws_EmailCópia.Trim <> "" Then
-                    Mailmsg.Bcc.Add(New System.Net.Mail.MailAddress(ws_EmailCópia))
+                If My.Forms.ExplorarUnidades.CheckBalancete.Checked = True Then
+                    Mailmsg.Attachments.Add(New System.Net.Mail.Attachment(My.Forms.ExplorarUnidades.txtbalancete.Text.Trim))
                 End If
+                If My.Forms.ExplorarUnidades.CheckEdital.Checked = True Then
+                    Mailmsg.Attachments.Add(New System.Net.Mail.Attachment(My.Forms.ExplorarUnidades.txtEdital.Text.Trim))
+                End If
+                If My.Forms.ExplorarUnidades.CheckComunicado.Checked = True Then
+                    Mailmsg.Attachments.Add(New System.Net.Mail.Attachment(My.Forms.ExplorarUnidades.txtComunicado.Text.Trim))
+                End If
+                Mailmsg.Body = Mensagem
 
-
-            Next
-
-            Mailmsg.From = New System.Net.Mail.MailAddress(ws_email)
-            Mailmsg.IsBodyHtml = False
-            Mailmsg.Subject = Assunto
-            If My.Forms.ExplorarUnidades.CheckAta.Checked = True Then
-                Mailmsg.Attachments.Add(New System.Net.Mail.Attachment(My.Forms.ExplorarUnidades.txtAta.Text.Trim))
-            End If
-            If My.Forms.ExplorarUnidades.CheckBalancete.Checked = True Then
-                Mailmsg.Attachments.Add(New System.Net.Mail.Attachment(My.Forms.ExplorarUnidades.txtbalancete.Text.Trim))
-            End If
-            If My.Forms.ExplorarUnidades.CheckEdital.Checked = True Then
-                Mailmsg.Attachments.Add(New System.Net.Mail.Attachment(My.Forms.ExplorarUnidades.txtEdital.Text.Trim))
-            End If
-            If My.Forms.ExplorarUnidades.CheckComunicado.Checked = True Then
-                Mailmsg.Attachments.Add(New System.Net.Mail.Attachment(My.Forms.ExplorarUnidades.txtComunicado.Text.Trim))
-            End If
-            Mailmsg.Body = Mensagem
-
-            ' After the loop this holds only the value taken from the last list entry, which the
-            ' loop has already added.
-            If ws_EmailCópia Is Nothing Then ws_EmailCópia = ""
-            If ws_EmailCópia.Trim <> "" AndAlso Not Mailmsg.Bcc.Contains(New System.Net.Mail.MailAddress(ws_EmailCópia)) Then
-                Mailmsg.Bcc.Add(ws_EmailCópia)
-            End If
+                ' After the loop this holds only the value taken from the last list entry, which the
+                ' loop has already added.
+                If ws_EmailCópia Is Nothing Then ws_EmailCópia = ""
+                If ws_EmailCópia.Trim <> "" AndAlso Not Mailmsg.Bcc.Contains(New System.Net.Mail.MailAddress(ws_EmailCópia)) Then
+                    Mailmsg.Bcc.Add(ws_EmailCópia)
+                End If
                 Dim smtp As New Net.Mail.SmtpClient(servidor_stmp)
                 smtp.Credentials = New System.Net.NetworkCredential(Fu_le_Meuini("email-ALLETIX", "usuario", 100), Fu_le_Meuini("email-ALLETIX", "senha", 100))
                 ' Only the exact value "S" turns SSL on. An empty or any other value leaves it
