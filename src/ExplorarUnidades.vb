@@ -354,14 +354,14 @@ Public Class ExplorarUnidades
 
             ' Reset to 0 on each call and set to 1 only when Send throws.
             ws_erro = 0      'se ocorrer algum erro, conteudo sera 1, ao final poderei exibir mensagem
-            Dim servidor_stmp As String
+            Dim servidor_smtp As String
             Dim ws_tamanho As Integer = 0
             Dim ws_email As String
 
-            servidor_stmp = Fu_le_Meuini("email-ALLETIX", "smtp", 100)
+            servidor_smtp = Fu_le_Meuini("email-ALLETIX", "smtp", 100)
             ws_email = Fu_le_Meuini("email-ALLETIX", "email", 100)
 
-            If servidor_stmp = "" Then
+            If servidor_smtp = "" Then
                 MsgBox("Informe o nome do servidor SMTP no Estoque,ini.", MsgBoxStyle.Information, "Envia Email")
                 ws_erro = 1
                 Exit Function
@@ -425,7 +425,7 @@ Public Class ExplorarUnidades
                 If ws_EmailCópia.Trim <> "" AndAlso Not Mailmsg.Bcc.Contains(New System.Net.Mail.MailAddress(ws_EmailCópia)) Then
                     Mailmsg.Bcc.Add(ws_EmailCópia)
                 End If
-                Dim smtp As New Net.Mail.SmtpClient(servidor_stmp)
+                Dim smtp As New Net.Mail.SmtpClient(servidor_smtp)
                 smtp.Credentials = New System.Net.NetworkCredential(Fu_le_Meuini("email-ALLETIX", "usuario", 100), Fu_le_Meuini("email-ALLETIX", "senha", 100))
                 ' Only the exact value "S" turns SSL on. An empty or any other value leaves it
                 ' off.
