@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports Administradora.BLL.GerarEnvelope
 Public Class Unidades
     Dim ws_código As Integer
     Private Sub Unidades_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -1,4 +1,4 @@
-Namespace model
+Namespace Model
 Public Class Boleto
 
 #Region "propriedades dos campos da tabela de Boleto"

@@ -1,4 +1,4 @@
-Namespace model
+Namespace Model
 Public Class Empresa
 
 #Region "propriedades dos campos da tabela Empresa"

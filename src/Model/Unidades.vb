@@ -1,4 +1,3 @@
-Imports Administradora.Model
 Namespace Model
 Public Class Unidades
 
