@@ -37,7 +37,7 @@ Public Class GerarEnvelope
         ' Relaxed delegate conversion lets the parameterless Begin_Print and End_Print handle
         ' these events.
         AddHandler printDoc.BeginPrint, AddressOf Me.Begin_Print
-        AddHandler printDoc.PrintPage, AddressOf rptProdutos
+        AddHandler printDoc.PrintPage, AddressOf rptEnvelope
         AddHandler printDoc.EndPrint, AddressOf Me.End_Print
 
         Dim printPreviewDialog As New PrintPreviewDialog
@@ -76,7 +76,7 @@ Public Class GerarEnvelope
     End Sub 'PrintDocument1_BeginPrint
 
 
-    Public Sub rptProdutos(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs)
+    Public Sub rptEnvelope(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs)
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim topMargin As Single = e.MarginBounds.Top
         Dim rightMargin As Single = e.MarginBounds.Right
