@@ -198,7 +198,7 @@ Public Class Administradora
         FrmBalancete.Show()
     End Sub
 
-    Private Function GerarSenhasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GerarSenhasToolStripMenuItem.Click
+    Private Sub GerarSenhasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GerarSenhasToolStripMenuItem.Click
         Dim caracteres As String
         caracteres = "abcdefhijkmnopqrstuvxwyz123456789"
         Dim arrString() As Char
@@ -210,7 +210,7 @@ Public Class Administradora
             proSenha += arrString(i)
         Next
         MsgBox("Senha Gerada: " & proSenha, MsgBoxStyle.Information)
-    End Function
+    End Sub
     ''' <summary>
     ''' The 33-character set has 24 lowercase letters and the digits 1 to 9. The first 8 entries of
     ''' a shuffled permutation are taken, so no character repeats within a password.
