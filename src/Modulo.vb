@@ -554,7 +554,6 @@ L0:
         ' library accepts for a date and a value.
         Dim boleto1 As New BoletoNet.Boleto(Calcular.DataPagto.Text, Calcular.Total.Text, "109", NumeroBoleto, c, New BoletoNet.EspecieDocumento(CInt(Banco), 2))
 
-
         boleto1.Carteira = "109"
 
         boleto1.Especie = "R$"
@@ -724,7 +723,6 @@ L0:
         c.CPFCNPJ = Empresa.cnpj
         c.Nome = Empresa.Nome
         Dim boleto1 As New BoletoNet.Boleto(Calcular.DataPagto.Text, Calcular.Total.Text, "109", NumeroBoleto, c, New BoletoNet.EspecieDocumento(104, 2))
-
 
         ' The constructor received "109", and this later assignment is the carteira the slip
         ' keeps.
